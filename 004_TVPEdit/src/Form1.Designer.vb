@@ -1,0 +1,52 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripButton_New As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton_Open As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton_Save As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton_SaveAs As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton_Copy As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton_Paste As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton_Cut As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton_Delete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton_Vordergrund As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton_Hintergrund As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStrip_Toolbox As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton_AddLabel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton_AddLine As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton_AddEA As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton_AddButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton_AddGrafik As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents Label_Allgemein2_Datentyp As System.Windows.Forms.Label
+    Friend WithEvents Button_SchriftColor_Text_SO As System.Windows.Forms.Button
+    Friend WithEvents Button_SchriftColor_Text_S As System.Windows.Forms.Button
+    Friend WithEvents Button_SchriftColor_Text_SW As System.Windows.Forms.Button
+    Friend WithEvents Button_SchriftColor_Text_NO As System.Windows.Forms.Button
+    Friend WithEvents Button_SchriftColor_Text_N As System.Windows.Forms.Button
+    Friend WithEvents Button_SchriftColor_Text_NW As System.Windows.Forms.Button
+    Friend WithEvents CheckBox_SchriftColor_Rand As System.Windows.Forms.CheckBox
+    Friend WithEvents ListBox_Steuern As System.Windows.Forms.ListBox
+    Friend WithEvents Button_Sound_Play As System.Windows.Forms.Button
+    Friend WithEvents Label_Sound_Time As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Seiten_Hohe As System.Windows.Forms.TextBox
+    Friend WithEvents Label_Seiten_X As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Seiten_Breite As System.Windows.Forms.TextBox
+    Friend WithEvents Button_Call_Variablen_02 As System.Windows.Forms.Button
+    Friend WithEvents TextBox_SchriftColor_BGfarbe As System.Windows.Forms.TextBox
+    Friend WithEvents Button_Call_Variablen_01 As System.Windows.Forms.Button
+    Friend WithEvents TextBox_SchriftColor_Textfarbe As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_BG_Picture As System.Windows.Forms.TextBox
+    Friend WithEvents Button_Call_Sounds_01 As System.Windows.Forms.Button
+    Friend WithEvents Button_Call_Graphics_01 As System.Windows.Forms.Button
+    Friend WithEvents TextBox_Page_Sound As System.Windows.Forms.TextBox
+    Friend WithEvents Button_Call_Variablen_08 As System.Windows.Forms.Button
+    Friend WithEvents Button_Call_Variablen_07 As System.Windows.Forms.Button
+    Friend WithEvents Button_Call_Variablen_06 As System.Windows.Forms.Button
+    Friend WithEvents Button_Call_Variablen_05 As System.Windows.Forms.Button
+    Friend WithEvents TextBox_Steuern_Offset_Y_Var As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Steuern_Offset_X_Var As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Steuern_AVar As System.Windows.Forms.TextBox
+End Class
