@@ -161,93 +161,72 @@ namespace MediaPlayer {
     /// matching interface member breaks that forwarding. ComVisible(false) keeps the delegates out
     /// of any exported type library, because only managed subscribers use them.
     /// </summary>
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_DVDNotifyEventHandler([System.Runtime.InteropServices.InAttribute()] int EventCode, [System.Runtime.InteropServices.InAttribute()] int EventParam1, [System.Runtime.InteropServices.InAttribute()] int EventParam2);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_EndOfStreamEventHandler([System.Runtime.InteropServices.InAttribute()] int Result);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_KeyDownEventHandler([System.Runtime.InteropServices.InAttribute()] short KeyCode, [System.Runtime.InteropServices.InAttribute()] short ShiftState);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_KeyUpEventHandler([System.Runtime.InteropServices.InAttribute()] short KeyCode, [System.Runtime.InteropServices.InAttribute()] short ShiftState);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_KeyPressEventHandler([System.Runtime.InteropServices.InAttribute()] short CharacterCode);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_MouseMoveEventHandler([System.Runtime.InteropServices.InAttribute()] short Button, [System.Runtime.InteropServices.InAttribute()] short ShiftState, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_XPOS_PIXELS")] int x, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_YPOS_PIXELS")] int y);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_MouseDownEventHandler([System.Runtime.InteropServices.InAttribute()] short Button, [System.Runtime.InteropServices.InAttribute()] short ShiftState, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_XPOS_PIXELS")] int x, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_YPOS_PIXELS")] int y);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_MouseUpEventHandler([System.Runtime.InteropServices.InAttribute()] short Button, [System.Runtime.InteropServices.InAttribute()] short ShiftState, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_XPOS_PIXELS")] int x, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_YPOS_PIXELS")] int y);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_ClickEventHandler([System.Runtime.InteropServices.InAttribute()] short Button, [System.Runtime.InteropServices.InAttribute()] short ShiftState, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_XPOS_PIXELS")] int x, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_YPOS_PIXELS")] int y);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_DblClickEventHandler([System.Runtime.InteropServices.InAttribute()] short Button, [System.Runtime.InteropServices.InAttribute()] short ShiftState, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_XPOS_PIXELS")] int x, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_YPOS_PIXELS")] int y);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_OpenStateChangeEventHandler([System.Runtime.InteropServices.InAttribute()] int OldState, [System.Runtime.InteropServices.InAttribute()] int NewState);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_PlayStateChangeEventHandler([System.Runtime.InteropServices.InAttribute()] int OldState, [System.Runtime.InteropServices.InAttribute()] int NewState);
     
     /// <summary>
     /// The strings are the managed copies made during marshalling and may be null.
     /// </summary>
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_ScriptCommandEventHandler([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string scType, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string Param);
     
     /// <summary>
     /// The bool here is the one already converted from the VARIANT_BOOL sent by the player.
     /// </summary>
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_BufferingEventHandler([System.Runtime.InteropServices.InAttribute()] bool Start);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_ErrorEventHandler();
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_MarkerHitEventHandler([System.Runtime.InteropServices.InAttribute()] int MarkerNum);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_WarningEventHandler([System.Runtime.InteropServices.InAttribute()] int WarningType, [System.Runtime.InteropServices.InAttribute()] int Param, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string Description);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_NewStreamEventHandler();
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_DisconnectEventHandler([System.Runtime.InteropServices.InAttribute()] int Result);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_PositionChangeEventHandler([System.Runtime.InteropServices.InAttribute()] double oldPosition, [System.Runtime.InteropServices.InAttribute()] double newPosition);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_DisplayModeChangeEventHandler();
     
@@ -255,7 +234,6 @@ namespace MediaPlayer {
     /// The delegate takes the same enum type as the interface member, so no cast is needed when
     /// forwarding the value.
     /// </summary>
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
     [ComVisibleAttribute(false)]
     public delegate void _MediaPlayerEvents_ReadyStateChangeEventHandler([System.Runtime.InteropServices.InAttribute()] ReadyStateConstants ReadyState);
 }

@@ -23,6 +23,5 @@ namespace MediaPlayer {
     /// because only managed subscribers use it.
     /// </summary>
     [ComVisible(false)]
-    [TypeLibType(TypeLibTypeFlags.FHidden)]
     public delegate void _IRadioPlayerEvents_StateChangeEventHandler([MarshalAs(UnmanagedType.BStr)] [In()] string bszUrl, [In()] bool fPlay, [In()] int lVolume, [In()] bool fMute);
 }

@@ -1,0 +1,9 @@
+using Xunit;
+
+[assembly: CollectionBehavior(DisableTestParallelization = true)]
+
+public class PlayerTests
+{
+    [Fact]
+    public void Placeholder() { }
+}
