@@ -16,9 +16,8 @@ Module MyRegistry
         ' Deletes the key.
         Dim rkRoot As RegistryKey = Registry.ClassesRoot
         Try
-            ' DeleteSubKey fails if the key has subkeys or is missing; the error is swallowed and
-            ' the key stays.
-            rkRoot.DeleteSubKey(sKey)
+            ' The key goes with all its subkeys; a missing key throws and the error is swallowed.
+            rkRoot.DeleteSubKeyTree(sKey)
         Catch
         End Try
     End Sub

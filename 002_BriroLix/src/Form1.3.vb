@@ -3,6 +3,7 @@ Imports System.Threading
 Imports System.Security.Cryptography
 
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Form1
 	Inherits System.Windows.Forms.Form
 
@@ -2103,4 +2104,65 @@ Partial Public Class Form1
 		Me.ResumeLayout(False)
 
 	End Sub
+	Private components As System.ComponentModel.IContainer
+	Friend WithEvents AxMediaPlayer2 As AxMediaPlayer.AxMediaPlayer
+	Friend WithEvents Button1 As System.Windows.Forms.Button
+	Friend WithEvents Button2 As System.Windows.Forms.Button
+	Friend WithEvents Button3 As System.Windows.Forms.Button
+	Friend WithEvents Button4 As System.Windows.Forms.Button
+	Friend WithEvents Button5 As System.Windows.Forms.Button
+	Friend WithEvents Button6 As System.Windows.Forms.Button
+	Friend WithEvents Button26 As System.Windows.Forms.Button
+	Friend WithEvents Button27 As System.Windows.Forms.Button
+	Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+	Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+	Friend WithEvents Label6 As System.Windows.Forms.Label
+	Friend WithEvents Label7 As System.Windows.Forms.Label
+	Friend WithEvents Label8 As System.Windows.Forms.Label
+	Friend WithEvents Label136 As System.Windows.Forms.Label
+	Friend WithEvents Label137 As System.Windows.Forms.Label
+	Friend WithEvents Label139 As System.Windows.Forms.Label
+	Friend WithEvents Label140 As System.Windows.Forms.Label
+	Friend WithEvents Label151 As System.Windows.Forms.Label
+	Friend WithEvents Label156 As System.Windows.Forms.Label
+	Friend WithEvents MainMenu1 As System.Windows.Forms.MainMenu
+	Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem4 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem5 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem6 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem7 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem8 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem9 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem10 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem11 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem12 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem13 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem14 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem15 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem16 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem18 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem19 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem20 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem21 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem23 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem24 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem26 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem27 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem30 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem31 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItem32 As System.Windows.Forms.MenuItem
+	Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+	Friend WithEvents Panel23 As System.Windows.Forms.Panel
+	Friend WithEvents Panel24 As System.Windows.Forms.Panel
+	Friend WithEvents Panel_Grundeinstellung As System.Windows.Forms.Panel
+	Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+	Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+	Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+	Friend WithEvents TextBox54 As System.Windows.Forms.TextBox
+	Friend WithEvents TextBox58 As System.Windows.Forms.TextBox
+	Friend WithEvents TextBox63 As System.Windows.Forms.TextBox
+	Friend WithEvents TextBox64 As System.Windows.Forms.TextBox
+	Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
 End Class

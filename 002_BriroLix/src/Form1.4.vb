@@ -3,6 +3,12 @@ Partial Public Class Form1
 
 #Region "Deklaration"
     Friend WithEvents DataSetFehler As System.Data.DataSet
+    Private Shared m_vb6FormDefInstance As Form1, m_InitializingDefInstance As Boolean
+    Dim pb_var As Byte
+    Dim StartOver As Byte
+    Dim SaveOverWrite As Boolean
+    Dim IsOpenOrNew As Boolean
+    Dim QuickStart As Boolean
 
     ''' <summary>
     ''' Returns the single shared Form1 and builds a new one when none exists or the last one was
@@ -163,7 +169,7 @@ Partial Public Class Form1
         ProjectDir = ""
         ' ProjectDir is every path segment except the file name, each ending in "\". For example,
         ' "C:\Proj\a.tvl" gives "C:\Proj\".
-        Dim SplitGates() As String = Split(SaveFileDialog1.FileName, "\")
+        Dim SplitGates() As String = Split(Replace(SaveFileDialog1.FileName, "/", "\"), "\")
 
         For y = 0 To UBound(SplitGates) - 1
             ProjectDir = ProjectDir & SplitGates(y) & "\"
@@ -232,7 +238,7 @@ Partial Public Class Form1
         Dim y As Integer
 
         ProjectDir = ""
-        Dim SplitGates() As String = Split(ProjectFile, "\")
+        Dim SplitGates() As String = Split(Replace(ProjectFile, "/", "\"), "\")
 
 
         For y = 0 To UBound(SplitGates) - 1
@@ -290,6 +296,7 @@ Partial Public Class Form1
             System.IO.File.Move(SaveFileDialog1.FileName, "C:\$$tvl$$.tmp")
             SaveOverWrite = True
         End If
+        ProjectFile = SaveFileDialog1.FileName
         SaveTVL()
 
     End Sub
@@ -698,7 +705,7 @@ Partial Public Class Form1
     Private Sub MenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem21.Click
         NothingVisible()
         IconRefresh_LV2()
-        ListView_General.Visible = True
+        TreeView_Steuerungen.Visible = True
     End Sub
     Private Sub MenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem23.Click
         NothingVisible()
@@ -740,7 +747,7 @@ Partial Public Class Form1
         ComboBox36.Items.Insert(0, "Vorlage")
 
         For x = 0 To fileList.Length - 1
-            SplitRefresh = Split(fileList(x), "\")
+            SplitRefresh = Split(Replace(fileList(x), "/", "\"), "\")
             ' Offset by one because index 0 is always "Vorlage".
             ComboBox36.Items.Insert(x + 1, SplitRefresh(SplitRefresh.Length - 1))
         Next

@@ -117,7 +117,7 @@ Partial Public Class Form1
             ' ahead.
             Try
                 For xy = 0 To SteuerDir.Length - 1
-                    ms = Split(SteuerDir(xy), "\")
+                    ms = Split(SteuerDir(xy).Replace("/", "\"), "\")
 
                     ' A folder is a duplicate when its last path segment equals the entered name.
                     If TextBox13.Text = ms(ms.Length - 1) Then
@@ -194,8 +194,8 @@ NoSave:
     Private Sub IconRefresh(ByVal Verz As String, ByVal Exp As String, Optional ByVal Exp2 As String = "", Optional ByVal Exp3 As String = "")
 
         Dim WorkDir As String() = Directory.GetFiles(Verz, Exp)
-        Dim WorkDir2 As String() = Directory.GetFiles(Verz, Exp2)
-        Dim WorkDir3 As String() = Directory.GetFiles(Verz, Exp3)
+        Dim WorkDir2 As String() = If(Exp2 = "", New String() {}, Directory.GetFiles(Verz, Exp2))
+        Dim WorkDir3 As String() = If(Exp3 = "", New String() {}, Directory.GetFiles(Verz, Exp3))
 
         Dim icon As Drawing.Icon
 
@@ -232,7 +232,7 @@ NoSave:
             icon = System.Drawing.Icon.FromHandle(shfi.hIcon)
             ImageList1.Images.Add(icon)
 
-            Dim Filename As String() = Split(FilePath5, ("\"))
+            Dim Filename As String() = Split(FilePath5.Replace("/", "\"), ("\"))
 
             ' nIndex1 is a form-level counter used as the image index, and ImageList1 is never
             ' cleared here, so nIndex1 must stay equal to ImageList1.Images.Count or items show
@@ -256,7 +256,7 @@ NoSave:
                 Button27.Enabled = True
 
                 If File.Exists(TextBox58.Text) = True Then
-                    GraphicsPreview.Image = bildanzeigen(TextBox58.Text)
+                    GraphicsPreview.Image = bildanzeigen(TextBox58.Text, 0, 0)
                 End If
 
             End If
@@ -292,8 +292,8 @@ NoSave:
             If File.Exists(Application.StartupPath & "\TVPEdit.exe") = True Then
 
                 ' Shell with Wait set to False returns at once and does not wait for the editor to
-                ' close.
-                Shell(Application.StartupPath & "\TVPEdit.exe " & ProjectDir & "Pages\" & ListView_General.FocusedItem.SubItems(0).Text, vbNormalFocus, False)
+                ' close. The folder separator of the system keeps the editor's own folder its base.
+                Shell(Application.StartupPath & Path.DirectorySeparatorChar & "TVPEdit.exe " & ProjectDir & "Pages\" & ListView_General.FocusedItem.SubItems(0).Text, vbNormalFocus, False)
             Else
                 MsgBox("Konnte das Programm TVPEdit.exe nicht im Verzeichnis" & vbCrLf & """" & Application.StartupPath & """" & vbCrLf & _
                             "finden. Das Laden der Datei wird abgebrochen.", MsgBoxStyle.Information, "Datei nicht gefunden.")
@@ -598,7 +598,7 @@ NoSave:
 
             nIndex2 += 1
 
-            Dim Dir0 As String() = Split(FilePath5, ("\"))
+            Dim Dir0 As String() = Split(FilePath5.Replace("/", "\"), ("\"))
             ' The node key is the full folder path, which TreeView_Steuerungen_AfterSelect reads
             ' back through SelectedNode.Name to look for config.tvplc.
             Dim NewEntry As Object = TreeView_Steuerungen.Nodes.Add(FilePath5, Dir0(Dir0.Length - 1), nIndex2 - 1)
@@ -616,7 +616,7 @@ NoSave:
 
                 nIndex2 += 1
 
-                Dim Filename As String() = Split(FilePath6, ("\"))
+                Dim Filename As String() = Split(FilePath6.Replace("/", "\"), ("\"))
 
                 ' The icon for config.tvplc is still added to ImageList2 and counted in nIndex2
                 ' even though no node is made for it, so the counter stays equal to the number of

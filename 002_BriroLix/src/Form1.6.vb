@@ -142,17 +142,20 @@ Partial Public Class Form1
         ' FileMode.Create replaces any existing variable file completely.
         Fup = New IO.FileStream(VarFile, IO.FileMode.Create)
         FupSw = New IO.StreamWriter(Fup)
+        FupSw.NewLine = vbCrLf
 
         ' The loop stops one row short of the end. When the grid allows adding rows, its last row
         ' is the empty new-row placeholder. Example lines: "Speed" / "Integer" / "10" / "4" / ""
-        ' gives "Speed=DB10,INT4", and "Flag" / "Bit" / "M" / "3" / "1" gives "Flag=X3.1".
+        ' gives "Speed=DB10,INT4", and "Flag" / "Bit" / "M" / "3.1" / "" gives "Flag=M,X3.1".
         For i = 0 To DataGridView_General.Rows.Count - 2
             writedata = CStr(DataGridView_General.Rows(i).Cells(0).Value & "=")
-            ' Only a data block number gets the "DB<n>," prefix. A blank cell, a null cell (VB
-            ' treats Nothing as equal to "") and the area letters M, E and A add no prefix, and
-            ' the area letter itself is not written to the line.
+            ' A data block number gets the "DB<n>," prefix and the area letters M, E and A the
+            ' prefix "<letter>,". A blank cell or a null cell (VB treats Nothing as equal to "")
+            ' adds no prefix.
             If DataGridView_General.Rows(i).Cells(2).Value <> "" And DataGridView_General.Rows(i).Cells(2).Value <> "M" And DataGridView_General.Rows(i).Cells(2).Value <> "E" And DataGridView_General.Rows(i).Cells(2).Value <> "A" Then
                 writedata = writedata + "DB" & DataGridView_General.Rows(i).Cells(2).Value & ","
+            ElseIf DataGridView_General.Rows(i).Cells(2).Value <> "" Then
+                writedata = writedata & DataGridView_General.Rows(i).Cells(2).Value & ","
             End If
             ' A type not listed here adds no type code, so the address follows straight after "="
             ' or ",".
@@ -165,6 +168,8 @@ Partial Public Class Form1
                 Case "DInteger" : writedata = writedata + "DINT"
                 Case "String" : writedata = writedata + "S"
                 Case "Char" : writedata = writedata + "CHAR"
+                Case "Time" : writedata = writedata + "DWORDT"
+                Case "Date&Time" : writedata = writedata + "DWORDDT"
             End Select
             writedata = writedata & DataGridView_General.Rows(i).Cells(3).Value
             ' The bit part is added only when cell 4 holds text. A null cell counts as empty here
@@ -312,12 +317,12 @@ Partial Public Class Form1
             ElseIf Treffer(0) = "Resolution" Then
                 If Treffer.Length = 2 Then
                     ComboBox1.Text = Treffer(1)
+                    ' The resolution text has the form "Width x Height" with a space on each side of
+                    ' the x. For example, "800 x 600" sets BalRes to 800 by 600.
+                    Auflösung = Split(Treffer(1), " x ")
+                    BalRes.Width = Auflösung(0)
+                    BalRes.Height = Auflösung(1)
                 End If
-                ' The resolution text has the form "Width x Height" with a space on each side of
-                ' the x. For example, "800 x 600" sets BalRes to 800 by 600.
-                Auflösung = Split(Treffer(1), " x ")
-                BalRes.Width = Auflösung(0)
-                BalRes.Height = Auflösung(1)
 
             ElseIf Treffer(0) = "Fullscreen" Then
                 If Treffer.Length = 2 Then

@@ -95,13 +95,14 @@ Partial Public Class Form1
                     DataGridView_General.Rows.Item(intMax).Cells(1).Value = "DWord"
                     If InStr(strProp(1), ".") > 0 Then
                         strPoint = Split(strProp(1), ".")
-                        ' "DT" is tested before "T" because every "DT" entry also contains a "T".
-                        If InStr(strProp(1), "DT") > 0 Then
-                            DataGridView_General.Rows.Item(intMax).Cells(3).Value = Replace(Replace(strProp(1), "DWORD", ""), "DT", "")
+                        ' "DT" is tested before "T" because every "DT" entry also contains a "T". The
+                        ' search starts after "DWORD", whose D would make "DWORDT" look like "DT".
+                        If InStr(6, strProp(1), "DT") > 0 Then
+                            DataGridView_General.Rows.Item(intMax).Cells(3).Value = Replace(Replace(strPoint(0), "DWORD", ""), "DT", "")
                             DataGridView_General.Rows.Item(intMax).Cells(1).Value = "Date&Time"
                             DataGridView_General.Rows.Item(intMax).Cells(4).Value = strPoint(1)
                         ElseIf InStr(strProp(1), "T") > 0 Then
-                            DataGridView_General.Rows.Item(intMax).Cells(3).Value = Replace(Replace(strProp(1), "DWORD", ""), "T", "")
+                            DataGridView_General.Rows.Item(intMax).Cells(3).Value = Replace(Replace(strPoint(0), "DWORD", ""), "T", "")
                             DataGridView_General.Rows.Item(intMax).Cells(1).Value = "Time"
                             DataGridView_General.Rows.Item(intMax).Cells(4).Value = strPoint(1)
                         Else
@@ -109,7 +110,7 @@ Partial Public Class Form1
                             DataGridView_General.Rows.Item(intMax).Cells(4).Value = strPoint(1)
                         End If
                     Else
-                        If InStr(strProp(1), "DT") > 0 Then
+                        If InStr(6, strProp(1), "DT") > 0 Then
                             DataGridView_General.Rows.Item(intMax).Cells(3).Value = Replace(Replace(strProp(1), "DWORD", ""), "DT", "")
                             DataGridView_General.Rows.Item(intMax).Cells(1).Value = "Date&Time"
                         ElseIf InStr(strProp(1), "T") > 0 Then
@@ -332,7 +333,7 @@ Partial Public Class Form1
     ''' Explains the error DB layout. Bit 0.0 is the collective error bit, bytes 6 to 9 hold 32
     ''' distributor bits, and bytes 10 to 137 hold 128 bytes, or 1024 error bits.
     ''' </summary>
-    Private Sub Button34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button34.Click
         shoutout = MsgBox("Für die Fehlertabelle wird ein eigener DB benötigt." & vbCr & vbCr & "Als erstes wird ein FehlerSammelBit benötigt.(Adresse 0.0)" & vbCr & "Das zeigt an ob ein Fehler vorhanden ist." & vbCr & vbCr & "Nun kommen die VerteilerBits.(Adresse 6.0 - 9.7)" & vbCr & "Sie geben Aufschluss wo genau sich das Fehlerbit befindet." & vbCr & "..." & vbCr & vbCr & "Die Fehlerbits sind zwischen Adresse 10.0 und 137.7 angesiedelt." & vbCr & vbCr & "Wenn das Fehlersammelbit kommt, werden die Verteilerbits abgefragt." & vbCr & "Die Verteilerbits geben den Bereich des Fehlerbits an, der dann Abgefragt wird." & vbCr & "Durch das Fehlerbit wird der entsprechende Fehlertext ausgegeben." & vbCr & vbCr & "Mit dieser Methode können mehrere Fehler auf einmal angezeigt werden." & vbCr & "Es belastet aber den Datenverkehr nicht so stark wie einzelne permanente Abfragen.", vbInformation)
     End Sub
 
@@ -346,6 +347,7 @@ Partial Public Class Form1
         Dim strSplit() As String = Split(ComboBox1.Text, " x ")
         BalRes.Width = strSplit(0)
         BalRes.Height = strSplit(1)
+        Me.Size = BalRes
         ' Reruns the resize handler so the working area follows the new size.
         Form1_Resize(sso, sea)
     End Sub

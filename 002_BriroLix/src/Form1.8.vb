@@ -25,6 +25,16 @@ Partial Public Class Form1
     ''' </summary>
     Private NowOpening As Boolean
 
+    Private Declare Function SHGetFileInfo Lib "shell32.dll" Alias _
+    "SHGetFileInfo" (ByVal pszPath As String, ByVal dwFileAttributes As _
+    Integer, ByRef psfi As SHFILEINFO, ByVal cbFileInfo As Integer, _
+    ByVal uFlags As Integer) As IntPtr
+
+    Private Const SHGFI_ICON As Integer = &H100
+
+    Private nIndex1 = 0
+    Private nIndex2 = 0
+
 #Region "Verknüpfungen im Betriebssystem speichern"
     ''' <summary>
     ''' Registers .tvrez by creating the class key first and then the extension key, whose default
@@ -266,6 +276,7 @@ Partial Public Class Form1
         Label_DataGridView.Text = "Variablentabelle: <" & TreeView_Steuerungen.SelectedNode.Name & ">"
         ' Button19 saves to the controller named in this Tag, not to the current selection.
         Label_DataGridView.Tag = TreeView_Steuerungen.SelectedNode.Name
+        Button19.Tag = "1"
         DataGridView_General.Visible = True
         Label_DataGridView.Visible = True
         Panel1.Visible = True
@@ -291,6 +302,7 @@ Partial Public Class Form1
         OpenErrTable(TreeView_Steuerungen.SelectedNode.Name)
         Label_DataGridView.Text = "Fehlertabelle: <" & TreeView_Steuerungen.SelectedNode.Name & ">"
         Label_DataGridView.Tag = TreeView_Steuerungen.SelectedNode.Name
+        Button19.Tag = "2"
         DataGridView_General.Visible = True
         Label_DataGridView.Visible = True
         Panel1.Visible = True
