@@ -109,7 +109,7 @@ Partial Public Class Form1
                 ' therefore points at the same control in both TopLabel and GroundModul.ExtLabel.
                 ' Both must hold an entry for every index the loop visits. When NextFreeIndex
                 ' returns 0, the loop does not run and no TextField is written.
-                If TopLabel(NodeCtr).Tag = "remove" Then
+                If CStr(TopLabel(NodeCtr).Tag) = "remove" Then
                     Continue For
                 End If
 
@@ -275,7 +275,7 @@ Partial Public Class Form1
 
                 ' As with text fields, skipped entries keep NodeCtr aligned with
                 ' GroundModul.ExtTextEA.
-                If TopTextEA(NodeCtr).Tag = "remove" Then
+                If CStr(TopTextEA(NodeCtr).Tag) = "remove" Then
                     Continue For
                 End If
 
@@ -447,7 +447,7 @@ Partial Public Class Form1
 
                 ' As with text fields, skipped entries keep NodeCtr aligned with
                 ' GroundModul.ExtButton.
-                If TopButton(NodeCtr).Tag = "remove" Then
+                If CStr(TopButton(NodeCtr).Tag) = "remove" Then
                     Continue For
                 End If
 
@@ -605,7 +605,7 @@ Partial Public Class Form1
 
                 ' As with text fields, skipped entries keep NodeCtr aligned with
                 ' GroundModul.ExtPictureBox.
-                If TopPictureBox(NodeCtr).Tag = "remove" Then
+                If CStr(TopPictureBox(NodeCtr).Tag) = "remove" Then
                     Continue For
                 End If
 
@@ -734,7 +734,7 @@ Partial Public Class Form1
 
             ' The title shows only the file name. For example, "C:\Visu\Page1.tvp" gives "TVPEdit
             ' - Page1.tvp".
-            strSplitStr = Split(ProjectSaveFile, "\")
+            strSplitStr = Split(Replace(ProjectSaveFile, "/", "\"), "\")
             Me.Text = "TVPEdit - " & strSplitStr(strSplitStr.Length - 1)
 
             ' In VB, = "" is also true for Nothing, so a missing name adds no project suffix.

@@ -85,6 +85,8 @@ Partial Public Class Form1
                 Me.Controls.Add(TopTextEA(VarNewTopControl))
                 Panel_Window.Controls.AddRange(New Control() {TopTextEA(VarNewTopControl)})
                 With TopTextEA(VarNewTopControl)
+                    ' Multiline as when drawn, so the saved height is kept.
+                    .Multiline = True
                     .AllowDrop = True
                     ' Read-only in the editor, so the loaded Text cannot be typed over while
                     ' laying out the page.
@@ -486,7 +488,7 @@ Partial Public Class Form1
 
         ' The last part of the path after "\" is the file name; a path without a backslash is
         ' shown whole.
-        Dim Dateiname() As String = Split(ProjectSaveFile, "\")
+        Dim Dateiname() As String = Split(Replace(ProjectSaveFile, "/", "\"), "\")
         Me.Text = "TVPEdit - " & Dateiname(Dateiname.Length - 1)
         If ProjFileInfo.VisuName <> "" Then
             Me.Text = Me.Text & " [Projekt: " & ProjFileInfo.VisuName & "]"

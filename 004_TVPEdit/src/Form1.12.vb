@@ -259,7 +259,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Applies arrow-key moves and resizes to the selected object once per tick. Gindex must be a
     ''' valid index into the array chosen by ConNow: 1 labels, 2 input fields, 3 buttons, 4
-    ''' pictures.
+    ''' pictures, 5 combo boxes.
     ''' </summary>
     Private Sub Timer_GlobalKey_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_GlobalKey.Tick
         If Gindex = -1 Then Exit Sub
@@ -272,6 +272,8 @@ Partial Public Class Form1
             obj = TopButton(Gindex)
         ElseIf ConNow = 4 Then
             obj = TopPictureBox(Gindex)
+        ElseIf ConNow = 5 Then
+            obj = TopComboBox(Gindex)
         End If
         '----
         Dim step1 As Byte = 1
@@ -384,7 +386,7 @@ Partial Public Class Form1
     End Sub
 #End Region
 #Region "Load Defaults"
-    Private Sub ToolStripContainer1_ContentPanel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripContainer1.Load
+    Private Sub ToolStripContainer1_ContentPanel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripContainer1.ContentPanel.Load, MyBase.Load
         ' MCP True from the start lets the arrow keys move the selected object until an edit field
         ' takes focus.
         MCP = True

@@ -157,8 +157,8 @@ Partial Public Class Form1
 
         OpenFileDialog1.Filter = "BriroLixPagefile (*.tvp)|*.tvp"
         OpenFileDialog1.InitialDirectory = Application.ExecutablePath
-        OpenFileDialog1.ShowDialog()
-        ' An empty name means no file was chosen.
+        ' Cancel or an empty name means no file was chosen.
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         If OpenFileDialog1.FileName = "" Then Exit Sub
 
         Call Panel_Window_Click(GroundModul.sso, GroundModul.sea)
@@ -184,7 +184,7 @@ Partial Public Class Form1
 
     Private Sub ToolStripButton_SaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_SaveAs.Click
         SaveFileDialog1.Filter = "BriroLixPagefile (*.tvp)|*.tvp"
-        SaveFileDialog1.ShowDialog()
+        If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         If SaveFileDialog1.FileName = "" Then Exit Sub
         ' The chosen name becomes the project file and its directory the project directory before
         ' SaveTVP is called.
@@ -223,7 +223,7 @@ Partial Public Class Form1
                     ' values are written into that slot afterwards. The handler must fill this
                     ' same slot, or the values land on a different entry.
                     Index_Array = GroundModul.NextFreeIndex(TopLabel, 0)
-                    Call ToolStripButton_AddLabel_Click(GroundModul.sso, GroundModul.sea)
+                    Call PasteDrawType(1)
                     ' Size, text and styling are copied, but the location is not, so the pasted
                     ' item stays where the add handler placed it.
                     TopLabel(Index_Array).Width = TopLabel(ObjectCopy(1)).Width
@@ -256,7 +256,7 @@ Partial Public Class Form1
                     GroundModul.ExtLabel(Index_Array).ControlCommandos.AddRange(GroundModul.ExtLabel(ObjectCopy(1)).ControlCommandos)
                 Case 2
                     Index_Array = GroundModul.NextFreeIndex(TopTextEA, 0)
-                    Call ToolStripButton_AddEA_Click(GroundModul.sso, GroundModul.sea)
+                    Call PasteDrawType(2)
                     TopTextEA(Index_Array).Width = TopTextEA(ObjectCopy(1)).Width
                     TopTextEA(Index_Array).Height = TopTextEA(ObjectCopy(1)).Height
                     TopTextEA(Index_Array).Text = TopTextEA(ObjectCopy(1)).Text
@@ -290,7 +290,7 @@ Partial Public Class Form1
                     GroundModul.ExtTextEA(Index_Array).ControlCommandos.AddRange(GroundModul.ExtTextEA(ObjectCopy(1)).ControlCommandos)
                 Case 3
                     Index_Array = GroundModul.NextFreeIndex(TopButton, 0)
-                    Call ToolStripButton_AddButton_Click(GroundModul.sso, GroundModul.sea)
+                    Call PasteDrawType(3)
                     TopButton(Index_Array).Width = TopButton(ObjectCopy(1)).Width
                     TopButton(Index_Array).Height = TopButton(ObjectCopy(1)).Height
                     TopButton(Index_Array).Text = TopButton(ObjectCopy(1)).Text
@@ -320,7 +320,7 @@ Partial Public Class Form1
                     GroundModul.ExtButton(Index_Array).ControlCommandos.AddRange(GroundModul.ExtButton(ObjectCopy(1)).ControlCommandos)
                 Case 4
                     Index_Array = GroundModul.NextFreeIndex(TopPictureBox, 0)
-                    Call ToolStripButton_AddGrafik_Click(GroundModul.sso, GroundModul.sea)
+                    Call PasteDrawType(4)
                     TopPictureBox(Index_Array).Width = TopPictureBox(ObjectCopy(1)).Width
                     TopPictureBox(Index_Array).Height = TopPictureBox(ObjectCopy(1)).Height
                     TopPictureBox(Index_Array).BackColor = TopPictureBox(ObjectCopy(1)).BackColor
@@ -347,7 +347,7 @@ Partial Public Class Form1
                     GroundModul.ExtPictureBox(Index_Array).ControlCommandos.AddRange(GroundModul.ExtPictureBox(ObjectCopy(1)).ControlCommandos)
                 Case 5
                     Index_Array = GroundModul.NextFreeIndex(TopComboBox, 0)
-                    Call ToolStripButton_AddComboBox_Click(GroundModul.sso, GroundModul.sea)
+                    Call PasteDrawType(5)
                     TopComboBox(Index_Array).Width = TopComboBox(ObjectCopy(1)).Width
                     TopComboBox(Index_Array).Height = TopComboBox(ObjectCopy(1)).Height
                     TopComboBox(Index_Array).Font = TopComboBox(ObjectCopy(1)).Font

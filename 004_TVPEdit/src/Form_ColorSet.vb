@@ -147,15 +147,16 @@ Public Class Form_ColorSet
         ComboBox_Auswahl_CS.Items.Add(TextBox_Name_CS.Text)
         ComboBox_Auswahl_CS.Text = TextBox_Name_CS.Text
         ' The whole collection is written to the project at once; closing the dialog does not
-        ' write anything.
+        ' write anything. Reading it back lists the new set in Form1's colour-set boxes too.
         SaveCSF(ProjectDirectory)
+        OpenCSF(ProjectDirectory)
     End Sub
     Private Sub Button_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Save.Click
-        ' Save only proceeds when the name field equals the selected combo text, so a set cannot
-        ' be renamed through Save.
+        ' When the name field differs from the selected combo text, Save asks first and then
+        ' stores under the typed name, so a set cannot be renamed through Save.
         If Not TextBox_Name_CS.Text = ComboBox_Auswahl_CS.Text Then
-            MsgBox("Das Ausgewähle ColorSet und der Angegebene Name sind unterschiedlich." + Chr(13) + Chr(10) + _
-                    "Soll trotzdem versucht werden auf den Angegebenen Namen zu speichern?", MsgBoxStyle.YesNo, "Namen sind Unterschiedlich")
+            If MsgBox("Das Ausgewähle ColorSet und der Angegebene Name sind unterschiedlich." + Chr(13) + Chr(10) + _
+                    "Soll trotzdem versucht werden auf den Angegebenen Namen zu speichern?", MsgBoxStyle.YesNo, "Namen sind Unterschiedlich") = MsgBoxResult.No Then _
             Exit Sub
         End If
         ' Checked after the match test: with both fields empty the first test passes and this one
@@ -203,7 +204,6 @@ Public Class Form_ColorSet
                 ColorSets(keepindex).Color_17 = Label_Color_17.BackColor
                 ColorSets(keepindex).Color_18 = Label_Color_18.BackColor
                 ColorSets(keepindex).Color_19 = Label_Color_19.BackColor
-                ComboBox_Auswahl_CS.Items.Add(TextBox_Name_CS.Text)
                 ComboBox_Auswahl_CS.Text = TextBox_Name_CS.Text
                 SaveCSF(ProjectDirectory)
                 Exit Sub

@@ -23,7 +23,7 @@ Public Class Form_Graphics
 
                 For Each dr As String In dir
 
-                    teil = Split(dr, "\")
+                    teil = Split(Replace(dr, "/", "\"), "\")
 
                     ' Key is the full path, text only the file name; selection and OK rebuild the
                     ' path from the text, so the graphics subdirectory must end with a separator.

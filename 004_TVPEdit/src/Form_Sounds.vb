@@ -26,7 +26,7 @@ Public Class Form_Sounds
                 dateiinfo.szDisplayName = New String(Chr(0), 260)
                 dateiinfo.szTypeName = New String(Chr(0), 80)
                 For Each datei In Dateien
-                    teile = Split(datei, "\")
+                    teile = Split(Replace(datei, "/", "\"), "\")
                     ' The key holds the full path and the text only the name after the last
                     ' backslash; other handlers join the folder with that text again.
                     node = TreeView_Sounds.Nodes.Add(datei, teile(teile.Length - 1))

@@ -67,7 +67,7 @@ Public Class Form_Variablen
                 Dim OrdnerSym As Icon = Icon.FromHandle(fi.hIcon)
                 ImageList1.Images.Add(OrdnerSym)                                                            'Pfad Icon übergeben
                 nIndex2 += 1                                                                                'Symbol zuweisung
-                Dim FolderTemp() As String = Split(DirItem, "\")
+                Dim FolderTemp() As String = Split(Replace(DirItem, "/", "\"), "\")
                 ' The image index is the count of icons added so far minus one. nIndex2 is never
                 ' reset and ImageList1 is never cleared, so both keep growing together across
                 ' reopenings and the indices stay matched.
@@ -81,7 +81,7 @@ Public Class Form_Variablen
                     ' This counts up even for the skipped config and alarm files, because their
                     ' icon is already in ImageList1 and the count has to stay equal to it.
                     nIndex2 += 1
-                    Dim fileTemp() As String = Split(Datei, "\")
+                    Dim fileTemp() As String = Split(Replace(Datei, "/", "\"), "\")
                     If fileTemp(fileTemp.Length - 1) = "config.tvplc" Or _
                         fileTemp(fileTemp.Length - 1) = "Alarmtable.tvat" Then Continue For
                     Dim DateiTN As TreeNode = PLCTN.Nodes.Add(Datei, fileTemp(fileTemp.Length - 1), nIndex2 - 1)            'Add and SelectedImageIndex
@@ -170,7 +170,7 @@ Public Class Form_Variablen
         Me.Cursor = Cursors.WaitCursor
         Application.DoEvents()
 
-        tmpLines = Split(SR.ReadToEnd, vbNewLine)
+        tmpLines = Split(Replace(SR.ReadToEnd, vbCr, ""), vbLf)
         SR.Close()
 
         ' The array is one slot longer than the line count. Unused slots stay Nothing, sort to the

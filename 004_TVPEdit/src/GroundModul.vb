@@ -177,7 +177,7 @@ Module GroundModul
         ' opened earlier.
         ProjFileInfo = New TVL_ProjectFile
 
-        Dim ProjektName() As String = Split(Fullpath_To_Check, "\")
+        Dim ProjektName() As String = Split(Replace(Fullpath_To_Check, "/", "\"), "\")
 
         ' With fewer than three path parts there is no project folder two levels up, so the result
         ' stays "".
@@ -1231,7 +1231,7 @@ Module GroundModul
         Form_Steuern.ComboBox_Seiten.Items.Insert(0, "")
 
         For Index As Integer = 0 To Seiten.Length - 1
-            Dim SeitenName() As String = Split(Seiten(Index), "\")
+            Dim SeitenName() As String = Split(Replace(Seiten(Index), "/", "\"), "\")
             Form_Steuern.ComboBox_Seiten.Items.Insert(Index + 1, SeitenName(SeitenName.Length - 1))
         Next
 
@@ -1306,15 +1306,15 @@ Module GroundModul
     ''' must stay as it is.
     ''' </summary>
     Private Sub ReadFromFile(ByVal filename As String)
-        Dim IDFilename() As String = Split(filename, "\") 'Erst Pfad abschneiden
+        Dim IDFilename() As String = Split(Replace(filename, "/", "\"), "\") 'Erst Pfad abschneiden
         Dim idv1 As IO.Stream 'fürs Auslesen
         Dim buffer(2) As Byte 'Puffer zum Herausfiltern
 
         SndTag.Name = IDFilename(IDFilename.Length - 1)
 
         idv1 = New IO.FileStream(filename, IO.FileMode.Open)
-        ' A file shorter than 128 bytes makes this Seek throw.
-        idv1.Seek(-128, IO.SeekOrigin.End) 'Begin Tag
+        ' A file shorter than 128 bytes is read from its start and has no tag.
+        idv1.Seek(-Math.Min(128, idv1.Length), IO.SeekOrigin.End) 'Begin Tag
         idv1.Read(buffer, 0, 3)
 
         ' Without the marker all four fields are cleared, so no tag from an earlier file stays
