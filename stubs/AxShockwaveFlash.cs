@@ -35,7 +35,7 @@ namespace AxShockwaveFlashObjects
 
         public bool Loop { get; set; }
 
-        public bool Playing { get; private set; }
+        bool playing;
 
         // "RRGGBB" in hex, as the player takes it; painted as the background
         public string BGColor
@@ -51,8 +51,8 @@ namespace AxShockwaveFlashObjects
             }
         }
 
-        public void Play() { Playing = true; }
-        public void Stop() { Playing = false; }
+        public void Play() { playing = true; }
+        public void Stop() { playing = false; }
         public void Rewind() { } // nothing is played, so there is no frame to go back to
 
         public void SetVariable(string name, string value)

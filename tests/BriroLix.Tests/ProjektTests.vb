@@ -161,10 +161,10 @@ Public Class ProjektTests
         Dim about = Global.BriroLix.My.MyProject.Forms.About
         Assert.True(about.Visible)
         Assert.EndsWith("PelvavioArch.mass", about.shwFlashplayer.Movie)
-        Assert.True(about.shwFlashplayer.Playing)
+        Assert.NotEqual("", about.shwFlashplayer.GetVariable("Selector"))
         about.Button1.PerformClick()
         Assert.False(about.Visible)
-        Assert.False(about.shwFlashplayer.Playing)
+        Assert.Equal("", about.shwFlashplayer.GetVariable("Selector"))
         Beende(f)
     End Sub
 
