@@ -484,11 +484,19 @@ Partial Public Class Form1
         ProjectDirectory = Check_Project(LauncherFile)
         OpenTVL(LauncherFile)
 
-        If System.IO.File.Exists(ProjectDirectory & SubDirectory.Pages & ProjFileInfo.StartPage) Then
+        If System.IO.File.Exists(ProjectDirectory & SubDirectory.Pages & ProjFileInfo.StartPage) AndAlso System.IO.Directory.Exists(ProjectDirectory & SubDirectory.Tags) Then
 
             OpenPLCTable(ProjectDirectory)
             OpenVarTable(ProjectDirectory)
             OpenTVP(ProjectDirectory & SubDirectory.Pages & ProjFileInfo.StartPage)
+
+            ' Rezeptverwaltung: Datenbank im Ordner Recipes des Projekts
+            RezPath = ProjectDirectory & SubDirectory.Recipes
+            ReDim Rezeptur(10, 15)
+            ReDim C_Rezeptur(10, 15)
+            Open_RezDB()
+            Panel1.Visible = True
+            Panel1.BringToFront()
 
         Else
 

@@ -117,11 +117,11 @@ Partial Public Class Form1
                                     If PLC(Sending.PLC_ID).Status.Connected = True Then
                                         Call writeIntLND(Sending.PLC_ID, Sending.Tag_Area, Sending.Tag_AreaNumber, Sending.Tag_Adress, Sending.Tag_Value)
                                     End If
-                                ElseIf Sending.Tag_Typ = "DInterger" Or Sending.Tag_Typ = "DWord" Then
+                                ElseIf Sending.Tag_Typ = "DInteger" Or Sending.Tag_Typ = "DWord" Then
                                     'Bit´s schreiben
                                     If PLC(Sending.PLC_ID).Status.Connected = True Then
-                                        ' Tag_Typ is matched against these exact strings,
-                                        ' "DInterger" included; any other type writes nothing.
+                                        ' Tag_Typ is matched against these exact strings; any
+                                        ' other type writes nothing.
                                         Call writeDintLND(Sending.PLC_ID, Sending.Tag_Area, Sending.Tag_AreaNumber, Sending.Tag_Adress, Sending.Tag_Value)
                                     End If
                                 End If
@@ -405,8 +405,8 @@ Partial Public Class Form1
                     FileGet(1, rezlock, 9 + (n * 3)) 'RezeptSperre/Übernommen
 
                     ' A deleted name keeps its slot and number. Yes sets flag 1; No sets flag 2
-                    ' and calls GeloeschtesNeuErstellen. Both answers go on to the saving pass
-                    ' below, while Cancel leaves without saving.
+                    ' and clears the old data with GeloeschtesNeuErstellen. Both answers keep the
+                    ' index open for the saving pass below, while Cancel leaves without saving.
                     If rezlock = 0 Then
                         'Rezept geÖffnet aber gelöscht
                         RezCancel = True
@@ -418,7 +418,6 @@ Partial Public Class Form1
                             Exit Sub
                         ElseIf shoutout = vbYes Then
                             FilePut(1, 1, 9 + (n * 3)) 'RezeptSperre/Übernommen Weder entsperren
-                            FileClose(1)
                             RezCombo.Items.Add(RezCombo.Text)
                             shoutout = MsgBox("Rezeptnummer <" & RezCombo.Text & "> wiederhergestellt.", vbInformation)
                             RezCancel = False
@@ -427,6 +426,7 @@ Partial Public Class Form1
                             FileClose(1)
                             RezCombo.Items.Add(RezCombo.Text)
                             Call GeloeschtesNeuErstellen(n)
+                            FileOpen(1, RezPath & "\RezDB_VA01.irdbx", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 41)
                             RezCancel = False
                         End If
                     End If

@@ -30,6 +30,8 @@ Partial Public Class Form1
             shoutout = MsgBox("Rezepte können nur in Betriebsart Einrichten übertragen werden.", MsgBoxStyle.Information)
             Exit Sub
         End If
+        RezeptZurSPS()
+        Rez_SPS.BorderStyle = BorderStyle.None
 
     End Sub
 
@@ -220,22 +222,22 @@ Partial Public Class Form1
         Dim StartByte As Integer, EndByte As Integer
         Dim Xb As Byte, Yb As Byte
 
-        If File.Exists(RezPath & "\RezDB_VA01.irdbx") = True Then
-            FileOpen(1, RezPath & "\RezDB_VA01.irdbx", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 8)
+        If File.Exists(RezPath & "\RezDB_VA01.irdbd") = True Then
+            FileOpen(1, RezPath & "\RezDB_VA01.irdbd", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 8)
             FileGet(1, DBSignatur, 1, False)
             StartByte = 10 + ((350 * RezPos) - 350)
             EndByte = 10 + (350 * RezPos)
-            ' This clears StartByte to EndByte inclusive in the .irdbx file. For example, RezPos 1
+            ' This clears StartByte to EndByte inclusive in the .irdbd file. For example, RezPos 1
             ' clears records 10 to 360, which is 351 records.
             For j = StartByte To EndByte
                 ' The literal 0 is an Integer, so four bytes of each 8-byte record are written.
                 FilePut(1, 0, j)
             Next j
             FileClose(1)
-        ElseIf File.Exists(RezPath & "\RezDB_VA01.irdbx") = False Then
+        ElseIf File.Exists(RezPath & "\RezDB_VA01.irdbd") = False Then
             shoutout = MsgBox("Neue Rezept-Datenbank wird angelegt! (keines Vorhanden)", MsgBoxStyle.Information)
-            DBSignatur = "IRDBX1"
-            FileOpen(1, RezPath & "\RezDB_VA01.irdbx", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 8)
+            DBSignatur = "IRDBD1"
+            FileOpen(1, RezPath & "\RezDB_VA01.irdbd", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 8)
             FilePut(1, DBSignatur, 1, False)
             FileClose(1)
         End If
@@ -250,7 +252,7 @@ Partial Public Class Form1
         'übertragung doppelwort, nicht genug stellen in 32 bit überbrückt werden.
         'in schlimmsten fall fehler eine sekunde zu spät auswertbar.
         'Messen ob probleme aufgetreten!
-        If PLC(1).Status.Connected = True Then
+        If PLC(FSetupArray(0)).Status.Connected = True Then
             ' With BigF at 0, the scan runs on five more ticks and then stops until BigF becomes
             ' nonzero, which resets the counter. F_Buttler never exceeds 5.
             If BigF = 0 Then
@@ -262,7 +264,7 @@ Partial Public Class Form1
             ' This array is allocated fresh and all zero on every tick, so ErrNr ends as the count
             ' of set alarm bits found. Indices 1 to 32 hold group and bit; index 0 stays empty.
             Dim ErrArray(32, 32) As Integer
-            If ErrCancel = 1 Then Exit Sub
+            If ErrCancel = True Then Exit Sub
             Dim i As Integer, bytecheck As Single
             Dim j As Integer, rest As Single
             Dim W As Single, bi As Single
@@ -281,7 +283,7 @@ Partial Public Class Form1
                 ' Set before reading so that an overlapping tick is skipped. It is cleared at the
                 ' end of the handler.
                 ErrCancel = True
-                xBytes = readByteFLND(1, "DB", FSetupArray(1), 6)
+                xBytes = readByteFLND(FSetupArray(0), "DB", FSetupArray(1), 6)
                 For Nr = 0 To 3
                     bytecheck = CSng(xBytes(Nr))
                     For ShiftNr = 7 To 0 Step -1
@@ -294,9 +296,9 @@ Partial Public Class Form1
                             ' group byte 1 gives j 8.
                             j = ShiftNr + Nr * 8
                             Dim yBytes As Array
-                            ' The offset passed is 10 + 2 * j, for example 10 for group 0 and 12
+                            ' The offset passed is 10 + 4 * j, for example 10 for group 0 and 14
                             ' for group 1. Four bytes of each result are evaluated.
-                            yBytes = readByteFLND(1, "DB", FSetupArray(1), 10 + (2 * j))
+                            yBytes = readByteFLND(FSetupArray(0), "DB", FSetupArray(1), 10 + (4 * j))
                             For bcN = 0 To 3
                                 bytecheck2 = CSng(yBytes(bcN))
                                 For byteLoop = 7 To 0 Step -1
@@ -396,7 +398,7 @@ Partial Public Class Form1
             End If
         End If
 
-        ' This is also reached when PLC(1) is not connected.
+        ' This is also reached when the PLC is not connected.
         ErrCancel = False
     End Sub
 
@@ -488,6 +490,9 @@ Partial Public Class Form1
             Blackground.Width = BalRes.Width + 6
             Blackground.Height = BalRes.Height + 40
         End If
+        ' Der Hintergrund liegt hinter der Runtime: Form1 gehört ihm und liegt davor
+        Me.Owner = Blackground
+        Blackground.Show()
     End Sub
 
     Private Sub OpenPLCTable(ByVal MyProjectDirectory As String)
@@ -529,7 +534,7 @@ Partial Public Class Form1
                 For i = 0 To PLCDataArray.Length - 1
                     PLCDataArrayInner = Split(PLCDataArray(i), "|=|")
                     If PLCDataArrayInner(0) = "PLC" Then
-                        configSplit = Split(f, "\")
+                        configSplit = f.Split("\"c, "/"c)
                         ' The PLC entry only records the folder name; its value is not read.
                         PLC(v).Directory = configSplit(configSplit.Length - 1)
                     ElseIf PLCDataArrayInner(0) = "Name" Then
@@ -597,13 +602,15 @@ Partial Public Class Form1
         For Each d In Directory.GetDirectories(ProjectDirectory & SubDirectory.Tags)
 
             v = v + 1
-            dArray = Split(d, "\")
+            dArray = d.Split("\"c, "/"c)
 
             For Each f In Directory.GetFiles(d)
-                fArray = Split(f, "\")
+                fArray = f.Split("\"c, "/"c)
                 ' The connection config and the alarm table share the folder and are excluded.
                 ' CByte(v) throws OverflowException beyond 256 folders.
                 If fArray(fArray.Length - 1) <> "config.tvplc" And fArray(fArray.Length - 1) <> "Alarmtable.tvat" Then CollectTags(f, dArray(dArray.Length - 1) & "\" & fArray(fArray.Length - 1), CByte(v))
+                ' Die Fehlertabelle gehört zur PLC ihres Ordners (FSetupArray(0))
+                If fArray(fArray.Length - 1) = "Alarmtable.tvat" Then OpenErrTable(f) : FSetupArray(0) = v
             Next f
 
         Next d

@@ -47,13 +47,13 @@ Partial Public Class Form1
             TmpArrayDetail = Split(TmpArray(i), "|=|")
             If TmpArrayDetail(0) = "PLC" Then
                 ' Records without exactly one value are skipped, keeping the earlier value.
-                If TmpArrayDetail.Length = 2 Then ErrSettings(0) = TmpArrayDetail(1)
+                If TmpArrayDetail.Length = 2 Then FSetupArray(0) = TmpArrayDetail(1)
             ElseIf TmpArrayDetail(0) = "ErrorDB" Then
-                If TmpArrayDetail.Length = 2 Then ErrSettings(1) = TmpArrayDetail(1)
+                If TmpArrayDetail.Length = 2 Then FSetupArray(1) = TmpArrayDetail(1)
             ElseIf TmpArrayDetail(0) = "MaxError" Then
-                If TmpArrayDetail.Length = 2 Then ErrSettings(2) = TmpArrayDetail(1)
+                If TmpArrayDetail.Length = 2 Then FSetupArray(2) = TmpArrayDetail(1)
             ElseIf TmpArrayDetail(0) = "Cycle" Then
-                If TmpArrayDetail.Length = 2 Then ErrSettings(3) = TmpArrayDetail(1)
+                If TmpArrayDetail.Length = 2 Then FSetupArray(3) = TmpArrayDetail(1)
             ElseIf TmpArrayDetail(0) = "Error" Then
                 ' Each Error record opens the next row, so its fields must follow it.
                 ErrCount = ErrCount + 1
@@ -67,6 +67,9 @@ Partial Public Class Form1
                 If TmpArrayDetail.Length = 2 Then ErrTabelle(ErrCount, 3) = TmpArrayDetail(1)
             End If
         Next i
+        ' Mit MaxError > 0 wertet Notruf laufend aus (BigF), sonst nur die ersten Durchläufe
+        BigF = Val(FSetupArray(2))
+        Notruf.Enabled = True
     End Sub
 
 #End Region

@@ -61,6 +61,9 @@ Partial Public Class Form1
         Next
 
         ReDimensioning(AnzahlTextfields, AnzahlIOFields, AnzahlButtons)
+        ' Das Panel legt sein Fenster vor den Elementen an; sonst bleibt unter Mono ein Element, dessen
+        ' Fenster der ToolTip vorher anlegt, außerhalb des Panels (unsichtbar).
+        Dim PanelFenster As IntPtr = Panel_Window.Handle
 
         '----- Array füllen
         For aufrufdeszaehlers = 0 To XMLelement_Array.Length - 1
@@ -159,6 +162,10 @@ Partial Public Class Form1
                 End With
 
                 switch = 4
+
+            ElseIf XMLZeile_Array.Length = 1 AndAlso XmlPage.DocumentElement.Item(XMLZeile_Array(0)) IsNot Nothing Then
+                ' Ein Element, das die Runtime nicht kennt (z.B. PictureBox): seine Werte bleiben liegen
+                switch = 0
             End If
 
             If switch = 1 Then

@@ -142,11 +142,9 @@ Partial Public Class Form1
 
                     ElseIf VarIO.Obj_Pos = ObjectPosition.Visibility Then                                 'Visible
 
-                        ' For input fields mode 1 hides the field inside the
-                        ' Visible_From..Visible_To range and shows it outside, and mode 2 does the
-                        ' reverse. This is the opposite of labels; buttons follow the input field
-                        ' rule.
-                        If (HelpValue >= ExtTextEA(VarIO.Obj_ID).Visible_From) And (HelpValue <= ExtTextEA(VarIO.Obj_ID).Visible_To) Then
+                        ' Input fields and buttons use the label rule: mode 1 (Einblenden) shows the
+                        ' field inside the Visible_From..Visible_To range, mode 2 (Ausblenden) hides it.
+                        If Not ((HelpValue >= ExtTextEA(VarIO.Obj_ID).Visible_From) And (HelpValue <= ExtTextEA(VarIO.Obj_ID).Visible_To)) Then
 
                             If ExtTextEA(VarIO.Obj_ID).Visible = 1 Then
                                 TopTextEA(VarIO.Obj_ID).Visible = False
@@ -192,7 +190,7 @@ Partial Public Class Form1
 
                     ElseIf VarIO.Obj_Pos = ObjectPosition.Visibility Then                                 'Visible
 
-                        If (HelpValue >= ExtButton(VarIO.Obj_ID).Visible_From) And (HelpValue <= ExtButton(VarIO.Obj_ID).Visible_To) Then
+                        If Not ((HelpValue >= ExtButton(VarIO.Obj_ID).Visible_From) And (HelpValue <= ExtButton(VarIO.Obj_ID).Visible_To)) Then
 
                             If ExtButton(VarIO.Obj_ID).Visible = 1 Then
                                 TopButton(VarIO.Obj_ID).Visible = False
@@ -297,8 +295,8 @@ Partial Public Class Form1
 
     Private Sub SndTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SndTimer.Tick
 
-        ' This is an ElseIf chain, so only the first player found at its end is handled per tick,
-        ' checked from player 1 to 8. Player n uses Loopstatus(n-1) and SndStatus(n-1).
+        ' Each player is checked on its own, as an idle player also stands at its end (0 = 0).
+        ' Player n uses Loopstatus(n-1) and SndStatus(n-1).
         If AxMediaPlayer1.CurrentPosition = AxMediaPlayer1.Duration Then
             If Loopstatus(0) = False Then
                 SndStatus(0) = 0
@@ -308,7 +306,8 @@ Partial Public Class Form1
                 AxMediaPlayer1.Play()
             End If
 
-        ElseIf AxMediaPlayer2.CurrentPosition = AxMediaPlayer2.Duration Then
+        End If
+        If AxMediaPlayer2.CurrentPosition = AxMediaPlayer2.Duration Then
             If Loopstatus(1) = False Then
                 SndStatus(1) = 0
             ElseIf Loopstatus(1) = True Then
@@ -316,7 +315,8 @@ Partial Public Class Form1
                 AxMediaPlayer2.Play()
             End If
 
-        ElseIf AxMediaPlayer3.CurrentPosition = AxMediaPlayer3.Duration Then
+        End If
+        If AxMediaPlayer3.CurrentPosition = AxMediaPlayer3.Duration Then
             If Loopstatus(2) = False Then
                 SndStatus(2) = 0
             ElseIf Loopstatus(2) = True Then
@@ -324,7 +324,8 @@ Partial Public Class Form1
                 AxMediaPlayer3.Play()
             End If
 
-        ElseIf AxMediaPlayer4.CurrentPosition = AxMediaPlayer4.Duration Then
+        End If
+        If AxMediaPlayer4.CurrentPosition = AxMediaPlayer4.Duration Then
             If Loopstatus(3) = False Then
                 SndStatus(3) = 0
             ElseIf Loopstatus(3) = True Then
@@ -332,7 +333,8 @@ Partial Public Class Form1
                 AxMediaPlayer4.Play()
             End If
 
-        ElseIf AxMediaPlayer5.CurrentPosition = AxMediaPlayer5.Duration Then
+        End If
+        If AxMediaPlayer5.CurrentPosition = AxMediaPlayer5.Duration Then
             If Loopstatus(4) = False Then
                 SndStatus(4) = 0
             ElseIf Loopstatus(4) = True Then
@@ -340,7 +342,8 @@ Partial Public Class Form1
                 AxMediaPlayer5.Play()
             End If
 
-        ElseIf AxMediaPlayer6.CurrentPosition = AxMediaPlayer6.Duration Then
+        End If
+        If AxMediaPlayer6.CurrentPosition = AxMediaPlayer6.Duration Then
             If Loopstatus(5) = False Then
                 SndStatus(5) = 0
             ElseIf Loopstatus(5) = True Then
@@ -348,7 +351,8 @@ Partial Public Class Form1
                 AxMediaPlayer6.Play()
             End If
 
-        ElseIf AxMediaPlayer7.CurrentPosition = AxMediaPlayer7.Duration Then
+        End If
+        If AxMediaPlayer7.CurrentPosition = AxMediaPlayer7.Duration Then
             If Loopstatus(6) = False Then
                 SndStatus(6) = 0
             ElseIf Loopstatus(6) = True Then
@@ -356,7 +360,8 @@ Partial Public Class Form1
                 AxMediaPlayer7.Play()
             End If
 
-        ElseIf AxMediaPlayer8.CurrentPosition = AxMediaPlayer8.Duration Then
+        End If
+        If AxMediaPlayer8.CurrentPosition = AxMediaPlayer8.Duration Then
             If Loopstatus(7) = False Then
                 SndStatus(7) = 0
             ElseIf Loopstatus(7) = True Then

@@ -88,12 +88,14 @@ Partial Public Class Form1
     Dim ReadContainer As Tag_ReadWrite_Struct
     Dim WriteContainer As Tag_ReadWrite_Struct
     Dim ReadingVar As New System.Collections.ArrayList
-    Dim SendingVar As New System.Collections.ArrayList
+    Dim SendingVar As New System.Collections.Hashtable
     Private LastPageLoad As String
     Private LastVisuEnd, SiteTimerBreak As Boolean
 
     Public Sub New()
         MyBase.New()
+        ' The first Form1 (the one the start shows) is the default instance the sound module uses.
+        If m_vb6FormDefInstance Is Nothing OrElse m_vb6FormDefInstance.IsDisposed Then m_vb6FormDefInstance = Me
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()

@@ -263,10 +263,10 @@ Partial Public Class Form1
                             End If
                         Case 48 To 57
                             If Sender_Control.SelectionLength <= 0 Then
-                                If CInt(Sender_Control.Text + CStr(e.KeyChar)) < 0 Then
+                                If CLng(Sender_Control.Text + CStr(e.KeyChar)) < 0 Then
                                     e.KeyChar = ""
                                 End If
-                                If CInt(Sender_Control.Text + CStr(e.KeyChar)) > 4294967295 Then
+                                If CLng(Sender_Control.Text + CStr(e.KeyChar)) > 4294967295 Then
                                     e.KeyChar = ""
                                 End If
                             End If
@@ -294,10 +294,10 @@ Partial Public Class Form1
                             End If
                         Case 48 To 57
                             If Sender_Control.SelectionLength <= 0 Then
-                                If CInt(Sender_Control.Text + CStr(e.KeyChar)) < -32767 Then
+                                If CInt(Sender_Control.Text + CStr(e.KeyChar)) < -32768 Then
                                     e.KeyChar = ""
                                 End If
-                                If CInt(Sender_Control.Text + CStr(e.KeyChar)) > 32768 Then
+                                If CInt(Sender_Control.Text + CStr(e.KeyChar)) > 32767 Then
                                     e.KeyChar = ""
                                 End If
                             End If
@@ -325,10 +325,10 @@ Partial Public Class Form1
                             End If
                         Case 48 To 57
                             If Sender_Control.SelectionLength <= 0 Then
-                                If CInt(Sender_Control.Text + CStr(e.KeyChar)) < -2147483648 Then
+                                If CLng(Sender_Control.Text + CStr(e.KeyChar)) < -2147483648 Then
                                     e.KeyChar = ""
                                 End If
-                                If CInt(Sender_Control.Text + CStr(e.KeyChar)) > 2147483647 Then
+                                If CLng(Sender_Control.Text + CStr(e.KeyChar)) > 2147483647 Then
                                     e.KeyChar = ""
                                 End If
                             End If

@@ -434,7 +434,7 @@ Module GroundModul
         If Value < 16 Then
             Return Value
         Else
-            Return CInt(((Value / 16) * 10))
+            Return (Value \ 16) * 10 + (Value Mod 16)
         End If
     End Function
 
@@ -718,7 +718,7 @@ Module GroundModul
 
     ''' <summary>
     ''' Splits into two bytes, Result0 the high byte and Result1 the low byte. For example, 300
-    ''' gives 1 and 44. A negative input gives 0 and 0.
+    ''' gives 1 and 44. A negative input is taken as its 16-bit two's complement, so -2 gives 255 and 254.
     ''' </summary>
     Sub conv_in2by(ByVal IntCode As Single, Optional ByRef Result0 As Byte = 0, Optional ByRef Result1 As Byte = 0)
         Dim div As Single
@@ -733,6 +733,7 @@ Module GroundModul
         'Eingang: Double -> nur die untere Component annehmen
         'Ausgang: Double High & Lowbyte jeweils auf Feld30 bis Feld37 & Feld40 bis Feld47 als Ausganswert
 
+        If IntCode < 0 Then IntCode = IntCode + 65536
         BinAzu1 = IntCode
 
         For StelleX = 15 To 0 Step (-1)
@@ -802,9 +803,9 @@ Module GroundModul
 
     ''' <summary>
     ''' Splits into four bytes, most significant first. For example, 70000 gives 0, 1, 17 and 112.
-    ''' The parameter is a Single, which holds integers exactly only up to 16777216.
+    ''' A negative input is taken as its 32-bit two's complement, so -2 gives 255, 255, 255 and 254.
     ''' </summary>
-    Sub conv_di2by(ByVal IntCode As Single, Optional ByRef Result0 As Byte = 0, Optional ByRef Result1 As Byte = 0, Optional ByRef Result2 As Byte = 0, Optional ByRef Result3 As Byte = 0)
+    Sub conv_di2by(ByVal IntCode As Double, Optional ByRef Result0 As Byte = 0, Optional ByRef Result1 As Byte = 0, Optional ByRef Result2 As Byte = 0, Optional ByRef Result3 As Byte = 0)
 
         'Aus PelvavioUG.vba
         'Eingang: Double -> nur die untere Component annehmen
@@ -816,11 +817,12 @@ Module GroundModul
         Result2 = 0
         Result3 = 0
 
-        Dim div As Single
-        Dim BinAzu, BinAzu1 As Single
+        Dim div As Double
+        Dim BinAzu, BinAzu1 As Double
         Dim StelleX As Integer
 
         '+-+-+-+-+-+-+-+--+-+-+-+--+-+--+-+-+-++-++-+-+-+-+-+-++-+-++-+-+-++-+-+-+-+-+-+-+-++-++-+-+-+-+-+-+-++-+-++-+-+-+-+-+-+-+-++-+-+-+-++-+-+-+-
+        If IntCode < 0 Then IntCode = IntCode + 4294967296.0
         BinAzu1 = IntCode
 
         For StelleX = 31 To 0 Step (-1)
@@ -1034,7 +1036,7 @@ Module GroundModul
 
         'Nach der Startpage suchen
         'zerlege passed argument
-        Splitter = Split(Fullpath_To_Check, "\")
+        Splitter = Fullpath_To_Check.Split("\"c, "/"c)
         'suchet in dir minus letzten split wert nach der .tvl
         If Splitter.Length >= 2 Then
             ' Rebuilds the path from every segment except the last, e.g. "C:\Proj\Start.tvl" gives
@@ -1258,7 +1260,7 @@ Module GroundModul
         Dim VarLines() As String
 
         'Durchlauf kopieren
-        VarLines = Split(reader.ReadToEnd, vbCrLf)
+        VarLines = Split(Replace(reader.ReadToEnd, vbCr, ""), vbLf)
         reader.Close()
 
         ' After sorting, TagTable order follows the sorted line text instead of the file order.
@@ -1362,9 +1364,10 @@ Module GroundModul
                     Dim Tmp() As String
                     Tmp = Split(Splitter(1), ".")
 
-                    ' DT is tested before T because "DT" also contains "T". Removing only the T
+                    ' DT is tested before T because "DT" also contains "T"; the search starts after "DWORD",
+                    ' whose D would make "DWORDT" look like "DT". Removing only the T
                     ' would leave "D" in the address, and CInt would throw.
-                    If InStr(Splitter(1), "DT") > 0 Then
+                    If InStr(6, Splitter(1), "DT") > 0 Then
                         MyTableInsert.Tag_Format = "Date&Time"
                         MyTableInsert.Tag_Adress = CInt(Replace(Replace(Tmp(0), "DWORD", ""), "DT", ""))
                         MyTableInsert.Tag_Loop = CInt(Tmp(1))
@@ -1378,7 +1381,7 @@ Module GroundModul
                     End If
                 Else
 
-                    If InStr(Splitter(1), "DT") > 0 Then
+                    If InStr(6, Splitter(1), "DT") > 0 Then
                         MyTableInsert.Tag_Format = "Date&Time"
                         MyTableInsert.Tag_Adress = CInt(Replace(Replace(Splitter(1), "DWORD", ""), "DT", ""))
                     ElseIf InStr(Splitter(1), "T") > 0 Then
@@ -1646,5 +1649,60 @@ Module GroundModul
 
     Public LND_Info As String
     Public LND_Level As String
+
+    ''' <summary>
+    ''' Art des Objekts einer gelesenen Variable (Tag_ReadWrite_Struct.Obj_Typ)
+    ''' </summary>
+    Enum ObjektTypIO As Byte
+        Label
+        Eingabe
+        Button
+    End Enum
+
+    ''' <summary>
+    ''' Eigenschaft des Objekts, die eine gelesene Variable steuert (Tag_ReadWrite_Struct.Obj_Pos)
+    ''' </summary>
+    Enum ObjectPosition As Byte
+        Tag
+        Beschreibung
+        Visibility
+        Backcolor
+        Forecolor
+        Wert
+    End Enum
+
+    ''' <summary>
+    ''' Returns the first free slot from 0 to 999. For Type 0, free means equal to Nothing. For Type
+    ''' 1, free means .Used is False, which is read late-bound, so Type 1 suits only arrays of
+    ''' structures with a Used field. An error on a single slot, e.g. past the array's end, is
+    ''' swallowed and the scan goes on. With no free slot the result is 0, the same as when slot 0
+    ''' is free.
+    ''' </summary>
+    Public Function NextFreeIndex(ByVal Index As Array, Optional ByVal Type As Byte = 0) As Integer
+
+        For cnt As Integer = 0 To 999
+
+            Try
+                If Type = 0 Then
+
+                    If Index(cnt) = Nothing Then
+                        NextFreeIndex = cnt
+                        Exit For
+                    End If
+
+                ElseIf Type = 1 Then
+
+                    If Index(cnt).Used = False Then
+                        NextFreeIndex = cnt
+                        Exit For
+                    End If
+
+                End If
+            Catch
+            End Try
+
+        Next
+
+    End Function
 
 End Module
