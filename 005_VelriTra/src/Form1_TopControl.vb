@@ -251,7 +251,7 @@ Partial Public Class Form1
                             'BackSpace
                         Case 13
                             If PLC(.PLC_ID).Status.Connected = True Then
-                                Modul_LND.writeDintLND(.PLC_ID, .Tag_Area, .Tag_AreaNumber, .Tag_Adress, CInt(Sender_Control.Text))
+                                Modul_LND.writeDintLND(.PLC_ID, .Tag_Area, .Tag_AreaNumber, .Tag_Adress, CDbl(Sender_Control.Text))
                             End If
                             LabelInfo = "PLC-send(" & .PLC_ID & " | " & .Tag_Area & .Tag_AreaNumber & " | " & .Tag_Adress & " = " & Sender_Control.Text & ")"
                             Panel_Window.Focus()

@@ -479,7 +479,7 @@ Module Modul_LND
         End If
     End Function
 
-    Public Function writeDintLND(ByVal Station As Byte, ByVal Area As String, ByVal AreaNr As Integer, ByVal Adress As Integer, ByVal Value As Integer) As Boolean
+    Public Function writeDintLND(ByVal Station As Byte, ByVal Area As String, ByVal AreaNr As Integer, ByVal Adress As Integer, ByVal Value As Double) As Boolean
         Dim String1(3) As Byte
         conv_di2by(Value, String1(0), String1(1), String1(2), String1(3))
         If PLC(Station).Status.Connected = False Then Exit Function

@@ -78,7 +78,8 @@ Public Class SpsTests
     Public Sub Eingabe_gefiltert_und_mit_Enter_geschrieben()
         Dim f = Starten(Anlegen("start.tvp", Seite("255|1|2|3",
             Element("IOField", 10, 10, "", "Input_Var", Tags & "Zahl"), Element("IOField", 10, 50, "", "Input_Var", Tags & "Wert"),
-            Element("IOField", 10, 90, "", "Input_Var", Tags & "Gross"), Element("IOField", 10, 130, "", "Input_Var", Tags & "Text"))))
+            Element("IOField", 10, 90, "", "Input_Var", Tags & "Gross"), Element("IOField", 10, 130, "", "Input_Var", Tags & "Text"),
+            Element("IOField", 10, 170, "", "Input_Var", Tags & "DWort"))))
         Try
             Dim Feld = (From c In f.Panel_Window.Controls.OfType(Of TextBox)() Order By c.Top).ToArray()
             Assert.True(Verbunden(f))
@@ -86,11 +87,13 @@ Public Class SpsTests
             Tippen(Feld(1), "256" & vbCr)
             Tippen(Feld(2), "-21474836489" & vbCr)
             Tippen(Feld(3), "abc" & vbCr)
-            Assert.Equal({"-12", "25", "-2147483648", "abc"}, (From t In Feld Select t.Text).ToArray())
+            Tippen(Feld(4), "42949672951" & vbCr)
+            Assert.Equal({"-12", "25", "-2147483648", "abc", "4294967295"}, (From t In Feld Select t.Text).ToArray())
             Assert.Equal({&HFF, &HF4}, Lesen(2, 2))
             Assert.Equal(25, Lesen(1, 1)(0))
             Assert.Equal({&H80, 0, 0, 0}, Lesen(4, 4))
             Assert.Equal({8, 3, 97, 98, 99}, Lesen(26, 5))
+            Assert.Equal({&HFF, &HFF, &HFF, &HFF}, Lesen(10, 4))
         Finally
             Schliessen(f)
         End Try
