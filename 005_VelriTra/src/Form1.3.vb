@@ -95,6 +95,8 @@ Partial Public Class Form1
                                 'Aussendende Variabel aufbereiten
 
                                 Dim Sending As Tag_ReadWrite_Struct = SendingVar(CmdString.GetValue(2))
+                                ' Der Wert kommt aus diesem Befehl: eine Variable kann je Auslöser einen eigenen haben
+                                Sending.Tag_Value = CmdString.GetValue(3)
                                 'Daten anzeigen
                                 LabelInfo = ("PLC-send(" & Sending.PLC_ID & " | " & Sending.Tag_Area & _
                                 Sending.Tag_AreaNumber & " | " & Sending.Tag_Adress & "." & _

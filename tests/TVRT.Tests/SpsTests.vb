@@ -102,7 +102,7 @@ Public Class SpsTests
     <Fact>
     Public Sub Variable_Steuern_schreibt_festen_Wert()
         Dim f = Starten(Anlegen("start.tvp", Seite("255|1|2|3",
-            Element("Button", 10, 10, "Los", "CtrlCmd", "Drücken | Variable Steuern | " & Tags & "Wort | 4711"),
+            Element("Button", 10, 10, "Los", "CtrlCmd", "Drücken | Variable Steuern | " & Tags & "Wort | 4711", "CtrlCmd", "Loslassen | Variable Steuern | " & Tags & "Wort | 0"),
             Element("TextField", 10, 50, "Minus", "CtrlCmd", "Klicken | Variable Steuern | " & Tags & "Gross | -5"))))
         Try
             Assert.True(Verbunden(f))
@@ -110,6 +110,8 @@ Public Class SpsTests
             Maus(Objekt(f, "Los"), "OnMouseDown")
             Maus(Objekt(f, "Minus"), "OnMouseClick")
             Assert.Equal({&H12, &H67}, Lesen(8, 2))
+            Maus(Objekt(f, "Los"), "OnMouseUp")
+            Assert.Equal({0, 0}, Lesen(8, 2))
             Assert.Equal({&HFF, &HFF, &HFF, &HFB}, Lesen(4, 4))
         Finally
             Schliessen(f)
