@@ -201,9 +201,9 @@ Public Class InhaltTests
             Process.Start("chmod", "+x """ & editor & """").WaitForExit()
             Dim tvl = BeispielProjekt(ordner)
             Dim p = Process.Start(New ProcessStartInfo("mono", """" & exe & """ seite """ & tvl & """") With {.UseShellExecute = False, .RedirectStandardError = True})
-            Dim fehler = p.StandardError.ReadToEnd()
-            Assert.True(p.WaitForExit(60000))
-            Assert.True(p.ExitCode = 0, fehler)
+            Dim fehler = p.StandardError.ReadToEndAsync()
+            If Not p.WaitForExit(60000) Then p.Kill() : p.WaitForExit()
+            Assert.True(p.ExitCode = 0, fehler.Result)
             Dim aufruf = Path.Combine(ordner, "aufruf.txt")
             For i = 1 To 50
                 If File.Exists(aufruf) AndAlso File.ReadAllText(aufruf) <> "" Then Exit For

@@ -172,9 +172,9 @@ Public Class ProjektTests
         ' "End" ends the whole process, so the menu is clicked in a process of its own (Kindprozess).
         Dim exe = New Uri(GetType(ProjektTests).Assembly.CodeBase).LocalPath
         Dim p = Process.Start(New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False, .RedirectStandardError = True})
-        Dim fehler = p.StandardError.ReadToEnd()
-        Assert.True(p.WaitForExit(60000))
-        Assert.True(p.ExitCode = 0, fehler)
+        Dim fehler = p.StandardError.ReadToEndAsync()
+        If Not p.WaitForExit(60000) Then p.Kill() : p.WaitForExit()
+        Assert.True(p.ExitCode = 0, fehler.Result)
     End Sub
 
 End Class

@@ -232,7 +232,7 @@ Public Class BefehlTests
         Dim Seite1 = Seite("255|1|2|3", Element("Button", 20, 20, "Ende", "CtrlCmd", "Loslassen | Runtime Beenden"))
         Dim p = Runtime(Anlegen("start.tvp", Seite1))
         Try
-            Assert.True(Warten(Function() XFenster.Klicken("Ende"), 20000))
+            Assert.True(Warten(Function() p.HasExited OrElse XFenster.Klicken("Ende") AndAlso p.WaitForExit(1000), 20000))
             Assert.True(p.WaitForExit(10000))
             Assert.Equal(0, p.ExitCode)
         Finally
@@ -240,7 +240,7 @@ Public Class BefehlTests
         End Try
         p = Runtime(Anlegen("start.tvp", Seite1))
         Try
-            Assert.True(Warten(Function() XFenster.FensterSchliessen("BriroLix"), 20000))
+            Assert.True(Warten(Function() p.HasExited OrElse XFenster.FensterSchliessen("BriroLix") AndAlso p.WaitForExit(1000), 20000))
             Assert.True(p.WaitForExit(10000))
             Assert.Equal(0, p.ExitCode)
         Finally
