@@ -1,6 +1,6 @@
 // Stands in for the Flash player ActiveX control AxShockwaveFlashObjects.AxShockwaveFlash (the About
 // boxes' animations). ActiveX can't be hosted here, so this is a plain control: it paints its BGColor,
-// keeps the movie, the loop flag, the play state and the variables set, and plays nothing.
+// keeps the movie, the loop flag and the variables set, and plays nothing.
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -35,8 +35,6 @@ namespace AxShockwaveFlashObjects
 
         public bool Loop { get; set; }
 
-        bool playing;
-
         // "RRGGBB" in hex, as the player takes it; painted as the background
         public string BGColor
         {
@@ -51,9 +49,10 @@ namespace AxShockwaveFlashObjects
             }
         }
 
-        public void Play() { playing = true; }
-        public void Stop() { playing = false; }
-        public void Rewind() { } // nothing is played, so there is no frame to go back to
+        // nothing is played, so there is nothing to start, stop or rewind
+        public void Play() { }
+        public void Stop() { }
+        public void Rewind() { }
 
         public void SetVariable(string name, string value)
         {

@@ -1672,37 +1672,16 @@ Module GroundModul
     End Enum
 
     ''' <summary>
-    ''' Returns the first free slot from 0 to 999. For Type 0, free means equal to Nothing. For Type
-    ''' 1, free means .Used is False, which is read late-bound, so Type 1 suits only arrays of
-    ''' structures with a Used field. An error on a single slot, e.g. past the array's end, is
-    ''' swallowed and the scan goes on. With no free slot the result is 0, the same as when slot 0
-    ''' is free.
+    ''' Der erste freie Platz (gleich Nothing) von 0 bis 999, wie NextFreeIndex des Editors mit Type 0;
+    ''' ein Fehler an einem Platz (hinter dem Ende des Arrays) wird übergangen, ohne freien Platz 0.
     ''' </summary>
-    Public Function NextFreeIndex(ByVal Index As Array, Optional ByVal Type As Byte = 0) As Integer
-
+    Public Function NextFreeIndex(ByVal Index As Array) As Integer
         For cnt As Integer = 0 To 999
-
             Try
-                If Type = 0 Then
-
-                    If Index(cnt) = Nothing Then
-                        NextFreeIndex = cnt
-                        Exit For
-                    End If
-
-                ElseIf Type = 1 Then
-
-                    If Index(cnt).Used = False Then
-                        NextFreeIndex = cnt
-                        Exit For
-                    End If
-
-                End If
+                If Index(cnt) = Nothing Then Return cnt
             Catch
             End Try
-
         Next
-
     End Function
 
 End Module
