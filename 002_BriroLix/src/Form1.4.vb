@@ -148,18 +148,16 @@ Partial Public Class Form1
 
             If MsgBox("Eine Visu ist noch aktiv. Die Daten könnten verloren gehen" & vbCr & "Soll die Visu verworfen werden und eine Neue erstellt werden?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                 Exit Sub
-            Else
-                Clear_All()
             End If
         End If
 
         SaveFileDialog1.Filter = "BriroLixLauncher (*.tvl)|*.tvl"
-        SaveFileDialog1.ShowDialog()
-        ' An empty name means the dialog was cancelled.
-        If SaveFileDialog1.FileName = "" Then Exit Sub
+        ' Cancel changes nothing; the open project is only cleared once a new name is chosen.
+        If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         ' A new project never overwrites an existing launcher file. If the name exists, nothing
         ' happens.
         If System.IO.File.Exists(SaveFileDialog1.FileName) Then Exit Sub
+        If IsOpenOrNew = True Then Clear_All()
 
         Dim y As Integer
         Dim x As Short
@@ -185,6 +183,7 @@ Partial Public Class Form1
         Button3.Enabled = True
         Button4.Enabled = True
         ComboBox36.SelectedIndex = 0
+        MenuItem7.Enabled = True
         MenuItem8.Enabled = True
         MenuItem17.Enabled = True
         MenuItem19.Enabled = True
@@ -218,17 +217,13 @@ Partial Public Class Form1
             If IsOpenOrNew = True Then
                 If MsgBox("Eine Visu ist noch aktiv. Die Daten könnten verloren gehen" & vbCr & "Soll die Visu verworfen werden und eine göffnet werden?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                     Exit Sub
-                Else
-                    Clear_All()
                 End If
             End If
 
             OpenFileDialog1.Filter = "BriroLixLauncher (*.tvl)|*.tvl"
             OpenFileDialog1.InitialDirectory = Application.ExecutablePath
-            OpenFileDialog1.ShowDialog()
-
-
-            If OpenFileDialog1.FileName = "" Then Exit Sub
+            If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+            If IsOpenOrNew = True Then Clear_All()
             ProjectFile = OpenFileDialog1.FileName
 
         End If
@@ -283,8 +278,7 @@ Partial Public Class Form1
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
 
         SaveFileDialog1.Filter = "BriroLixLauncher (*.tvl)|*.tvl"
-        SaveFileDialog1.ShowDialog()
-        If SaveFileDialog1.FileName = "" Then Exit Sub
+        If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         ' An existing target is not deleted. It is moved aside to a fixed temp file, and
         ' SaveOverWrite records that this happened.
         If System.IO.File.Exists(SaveFileDialog1.FileName) Then
@@ -498,20 +492,14 @@ Partial Public Class Form1
 
         ElseIf NavRightClick_Label1.Tag = 3 Then 'Grafiken
 
-            OpenFileDialog1.Filter = "BriroLixLauncher (*.tvl)|*.tvl"
-            OpenFileDialog1.InitialDirectory = Application.ExecutablePath
-            OpenFileDialog1.ShowDialog()
-
-
-            If OpenFileDialog1.FileName = "" Then Exit Sub
-            ProjectFile = OpenFileDialog1.FileName
-
             NavRightClick_Panel.Visible = False
+            DateiEinfuegen("Grafiken (*.jpg;*.bmp;*.gif)|*.jpg;*.bmp;*.gif", "Graphics\")
 
 
         ElseIf NavRightClick_Label1.Tag = 4 Then 'Sound
 
             NavRightClick_Panel.Visible = False
+            DateiEinfuegen("Sounds (*.mp3;*.wav;*.wma)|*.mp3;*.wav;*.wma", "Sounds\")
 
         ElseIf NavRightClick_Label1.Tag = 5 Then 'Archiv
             NavRightClick_Panel.Visible = False
@@ -538,6 +526,14 @@ Partial Public Class Form1
             NavRightClick_Panel.Visible = False
 
         End If
+    End Sub
+
+    'Kopiert die gewählte Datei in den Projektordner und zeigt dessen Liste neu an
+    Private Sub DateiEinfuegen(ByVal Filter As String, ByVal Ordner As String)
+        OpenFileDialog1.Filter = Filter
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        System.IO.File.Copy(OpenFileDialog1.FileName, ProjectDir & Ordner & System.IO.Path.GetFileName(OpenFileDialog1.FileName), True)
+        NavGear_SelectedIndexChanged(sso, sea)
     End Sub
 
     Private Sub NavRightClick_Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NavRightClick_Label2.Click
@@ -689,33 +685,39 @@ Partial Public Class Form1
 
     Private Sub MenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem19.Click
         NothingVisible()
+        NavGear.Items(0).Focused = True
         Panel_Grundeinstellung.Visible = True
     End Sub
     Private Sub MenuItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem17.Click
         NothingVisible()
+        NavGear.Items(5).Focused = True
         IconRefresh(ProjectDir & "Archives\", "*.tvarc", "", "")
         ListView_General.Visible = True
     End Sub
     Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem20.Click
         NothingVisible()
+        NavGear.Items(2).Focused = True
         IconRefresh(ProjectDir & "Pages\", "*.tvp", "", "")
         ListView_General.Visible = True
     End Sub
 
     Private Sub MenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem21.Click
         NothingVisible()
+        NavGear.Items(1).Focused = True
         IconRefresh_LV2()
         TreeView_Steuerungen.Visible = True
     End Sub
     Private Sub MenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem23.Click
         NothingVisible()
-        IconRefresh(ProjectDir & "Graphics\", "*.jpg", "*.bmp", "")
+        NavGear.Items(3).Focused = True
+        IconRefresh(ProjectDir & "Graphics\", "*.jpg", "*.bmp", "*.gif")
         ListView_General.Visible = True
     End Sub
 
     Private Sub MenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem24.Click
         NothingVisible()
-        IconRefresh(ProjectDir & "Sounds\", "*.mp3", "*.wav", "")
+        NavGear.Items(4).Focused = True
+        IconRefresh(ProjectDir & "Sounds\", "*.mp3", "*.wav", "*.wma")
         ListView_General.Visible = True
     End Sub
 
@@ -725,6 +727,7 @@ Partial Public Class Form1
 
     Private Sub MenuItem33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem33.Click
         NothingVisible()
+        NavGear.Items(6).Focused = True
         IconRefresh(ProjectDir & "Recipes\", "*.tvrez", "", "")
         ListView_General.Visible = True
     End Sub

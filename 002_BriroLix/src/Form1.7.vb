@@ -388,6 +388,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub MenuItem22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem22.Click
+        NothingVisible()
         RegistryPanel.Visible = True
     End Sub
 

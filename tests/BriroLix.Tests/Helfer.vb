@@ -41,23 +41,27 @@ Friend Module Helfer
         Return tvl
     End Function
 
-    ''' <summary>Runs a user action while a timer answers every modal dialog: file dialogs are cancelled
-    ''' (the program then goes on with the name set beforehand), message boxes get the given answer.
-    ''' Returns the message boxes' captions.</summary>
-    Function MitDialogen(aktion As Action, Optional antwort As DialogResult = DialogResult.Yes) As List(Of String)
+    ''' <summary>Runs a user action while a timer answers the topmost modal dialog: a file dialog by its
+    ''' Open/Save button (the name set beforehand is the one chosen) or, with datei = Cancel, by cancelling;
+    ''' a message box with the given answer. Returns the message boxes' captions.</summary>
+    Function MitDialogen(aktion As Action, Optional antwort As DialogResult = DialogResult.Yes, Optional datei As DialogResult = DialogResult.OK) As List(Of String)
         Dim gesehen As New List(Of String)
         Dim t As New Timer With {.Interval = 100}
+        Const Intern = BindingFlags.NonPublic Or BindingFlags.Instance
         AddHandler t.Tick, Sub()
-                               For Each g As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                   If Not g.Modal Then Continue For
-                                   If g.GetType().Name.Contains("MessageBox") Then
-                                       Dim text = g.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                       gesehen.Add(g.Text & "|" & If(text Is Nothing, "", text.GetValue(g)))
-                                       g.DialogResult = antwort
-                                   Else
-                                       g.DialogResult = DialogResult.Cancel
-                                   End If
-                               Next
+                               Dim g = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal)
+                               If g Is Nothing Then Return
+                               If g.GetType().Name.Contains("MessageBox") Then
+                                   Dim text = g.GetType().GetField("msgbox_text", Intern)
+                                   gesehen.Add(g.Text & "|" & If(text Is Nothing, "", text.GetValue(g)))
+                                   g.DialogResult = antwort
+                               ElseIf datei = DialogResult.OK Then
+                                   Dim dialog = g.GetType().GetField("owner", Intern).GetValue(g)
+                                   ' Later, not inside Tick: a prompt it opens (overwrite?) gets no ticks while Tick runs.
+                                   g.BeginInvoke(New Action(AddressOf DirectCast(GetType(FileDialog).GetField("openSaveButton", Intern).GetValue(dialog), Button).PerformClick))
+                               Else
+                                   g.DialogResult = datei
+                               End If
                            End Sub
         t.Start()
         Try

@@ -222,6 +222,7 @@ Public Class InhaltTests
             Dim tvl = BeispielProjekt(ordner)
             Using b As New Bitmap(4, 4)
                 b.Save(Path.Combine(ordner, "Graphics", "bild.bmp"), Imaging.ImageFormat.Bmp)
+                b.Save(Path.Combine(ordner, "Graphics", "bild.gif"), Imaging.ImageFormat.Gif)
             End Using
             Dim wav = Path.Combine(ordner, "Sounds", "ton.wav")
             Using w As New BinaryWriter(File.Create(wav))
@@ -230,13 +231,18 @@ Public Class InhaltTests
                 w.Write(8000) : w.Write(8000) : w.Write(CShort(1)) : w.Write(CShort(8)) : w.Write("data".ToCharArray()) : w.Write(1600) : w.Write(New Byte(1599) {})
             End Using
             Dim f = Starte("""" & tvl & """")
-            Navigiere(f, 3)
+            f.MenuItem23.PerformClick()
             Dim item = f.ListView_General.Items(0)
             Assert.Equal("bild.bmp", item.Text)
             item.Focused = True : item.Selected = True
             Assert.Equal("bild.bmp", f.TextBox54.Text)
             Assert.NotNull(f.GraphicsPreview.Image)
             MitDialogen(Sub() DoppelKlick(f.ListView_General))
+            ' A GIF's last byte (its trailer) is needed for the preview.
+            item = f.ListView_General.Items(1)
+            item.Focused = True : item.Selected = True
+            Assert.Equal(New Size(4, 4), f.GraphicsPreview.Image.Size)
+            f.GraphicsPreview.Refresh()
 
             Navigiere(f, 4)
             item = f.ListView_General.Items(0)
@@ -327,6 +333,19 @@ Public Class InhaltTests
             Assert.Equal("Neue Seite", f.NavRightClick_Label1.Text)
             Klick(f.NavRightClick_Label1)
             Assert.True(f.Panel4.Visible)
+
+            ' "Grafik einfügen" copies the chosen file into Graphics and lists it.
+            Dim bild = Path.Combine(ordner, "neu.bmp")
+            Using b As New Bitmap(2, 2)
+                b.Save(bild, Imaging.ImageFormat.Bmp)
+            End Using
+            Navigiere(f, 3)
+            RechtsKlick(f.NavGear)
+            Assert.Equal("Grafik einfügen", f.NavRightClick_Label1.Text)
+            f.OpenFileDialog1.FileName = bild
+            MitDialogen(Sub() Klick(f.NavRightClick_Label1))
+            Assert.True(File.Exists(Path.Combine(ordner, "Graphics", "neu.bmp")))
+            Assert.Equal("neu.bmp", f.ListView_General.Items(0).Text)
 
             For Each i In {5, 6}
                 Navigiere(f, i)

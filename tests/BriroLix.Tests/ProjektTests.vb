@@ -35,6 +35,7 @@ Public Class ProjektTests
             Next
             Assert.True(f.NavGear.Enabled)
             Assert.True(f.Panel_Grundeinstellung.Visible)
+            Assert.True(f.MenuItem7.Enabled)
             Beende(f)
 
             ' A name that exists is refused: nothing is written, no project is open.
@@ -65,6 +66,28 @@ Public Class ProjektTests
             Assert.False(f.CheckBox11.Checked)
             Assert.Equal({"Vorlage", "Seite1.tvp"}, f.ComboBox36.Items.Cast(Of String)().ToArray())
             Assert.Equal("Seite1.tvp", f.ComboBox36.Text)
+            Beende(f)
+        Finally
+            Directory.Delete(ordner, True)
+        End Try
+    End Sub
+
+    <Fact> Public Sub Abbrechen_InNeuOeffnenUndSpeichernUnter_AendertNichts()
+        Dim ordner = NeuerOrdner()
+        Try
+            Dim f = Starte()
+            Dim tvl = BeispielProjekt(ordner)
+            f.OpenFileDialog1.FileName = tvl
+            MitDialogen(Sub() f.Button2.PerformClick())
+            f.OpenFileDialog1.FileName = Path.Combine(ordner, "Anders.tvl")
+            MitDialogen(Sub() f.Button2.PerformClick(), datei:=DialogResult.Cancel)
+            f.SaveFileDialog1.FileName = Path.Combine(ordner, "Neu.tvl")
+            MitDialogen(Sub() f.Button1.PerformClick(), datei:=DialogResult.Cancel)
+            MitDialogen(Sub() f.Button4.PerformClick(), datei:=DialogResult.Cancel)
+            Assert.False(File.Exists(Path.Combine(ordner, "Neu.tvl")))
+            Assert.Equal("Visu1", f.TextBox1.Text)
+            f.MenuItem7.PerformClick()
+            Assert.Contains("<Visuname>Visu1</Visuname>", File.ReadAllText(tvl))
             Beende(f)
         Finally
             Directory.Delete(ordner, True)
