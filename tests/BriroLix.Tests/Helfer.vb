@@ -41,27 +41,28 @@ Friend Module Helfer
         Return tvl
     End Function
 
-    ''' <summary>Runs a user action while a timer answers the topmost modal dialog: a file dialog by its
-    ''' Open/Save button (the name set beforehand is the one chosen) or, with datei = Cancel, by cancelling;
-    ''' a message box with the given answer. Returns the message boxes' captions.</summary>
+    ''' <summary>Runs a user action while a timer answers every modal dialog: a file dialog with datei (OK: the
+    ''' name set beforehand is the one chosen), a message box with the given answer. Returns the message
+    ''' boxes' captions.</summary>
     Function MitDialogen(aktion As Action, Optional antwort As DialogResult = DialogResult.Yes, Optional datei As DialogResult = DialogResult.OK) As List(Of String)
         Dim gesehen As New List(Of String)
         Dim t As New Timer With {.Interval = 100}
         Const Intern = BindingFlags.NonPublic Or BindingFlags.Instance
         AddHandler t.Tick, Sub()
-                               Dim g = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal)
-                               If g Is Nothing Then Return
-                               If g.GetType().Name.Contains("MessageBox") Then
-                                   Dim text = g.GetType().GetField("msgbox_text", Intern)
-                                   gesehen.Add(g.Text & "|" & If(text Is Nothing, "", text.GetValue(g)))
-                                   g.DialogResult = antwort
-                               ElseIf datei = DialogResult.OK Then
-                                   Dim dialog = g.GetType().GetField("owner", Intern).GetValue(g)
-                                   ' Later, not inside Tick: a prompt it opens (overwrite?) gets no ticks while Tick runs.
-                                   g.BeginInvoke(New Action(AddressOf DirectCast(GetType(FileDialog).GetField("openSaveButton", Intern).GetValue(dialog), Button).PerformClick))
-                               Else
-                                   g.DialogResult = datei
-                               End If
+                               For Each g As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                   If Not g.Modal Then Continue For
+                                   If g.GetType().Name.Contains("MessageBox") Then
+                                       Dim text = g.GetType().GetField("msgbox_text", Intern)
+                                       gesehen.Add(g.Text & "|" & If(text Is Nothing, "", text.GetValue(g)))
+                                       g.DialogResult = antwort
+                                   Else
+                                       ' Mono's file dialog turns any closing but its own buttons' into Cancel, unless told
+                                       ' not to; its Open button would also leave the folder in the user's dialog history.
+                                       Dim dialog = g.GetType().GetField("owner", Intern)?.GetValue(g)
+                                       If TypeOf dialog Is FileDialog Then GetType(FileDialog).GetField("disable_form_closed_event", Intern).SetValue(dialog, True)
+                                       g.DialogResult = datei
+                                   End If
+                               Next
                            End Sub
         t.Start()
         Try
