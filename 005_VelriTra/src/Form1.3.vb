@@ -131,8 +131,11 @@ Partial Public Class Form1
 
                             Else
                                 If CmdString.GetValue(1) = "Boolsche Variable toggeln" Then
-
-
+                                    'Bit lesen und umgekehrt schreiben
+                                    Dim Toggle As Tag_ReadWrite_Struct = SendingVar(CmdString.GetValue(2))
+                                    If PLC(Toggle.PLC_ID).Status.Connected = True Then
+                                        Call writeBitLND(Toggle.PLC_ID, Toggle.Tag_Area, Toggle.Tag_AreaNumber, Toggle.Tag_Adress, Toggle.Tag_Bit, IIf(readBitLND(Toggle.PLC_ID, Toggle.Tag_Area, Toggle.Tag_AreaNumber, Toggle.Tag_Adress, Toggle.Tag_Bit) = 0, 1, 0))
+                                    End If
 
                                 Else
                                     If CmdString.GetValue(1) = "Seite laden" Then

@@ -62,7 +62,8 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Sammelt die Variablen, die geschrieben werden, unter ihrem Namen: Input_Var der EA-Felder und
-    ''' die Variable jedes Befehls "Variable Steuern | Variable | Wert" mit dem Wert in Tag_Value.
+    ''' die Variable jedes Befehls "Variable Steuern | Variable | Wert" mit dem Wert in Tag_Value und
+    ''' die jedes "Boolsche Variable toggeln | Variable".
     ''' </summary>
     Private Sub GetSendingVars()
         Dim i As Integer
@@ -83,6 +84,7 @@ Partial Public Class Form1
         For Each Kommando As String In Kommandos
             Dim Befehl() As String = Split(Kommando, " | ")
             If Befehl.Length > 3 AndAlso Befehl(1) = "Variable Steuern" Then AddSendingVar(Befehl(2), Befehl(3))
+            If Befehl.Length > 2 AndAlso Befehl(1) = "Boolsche Variable toggeln" Then AddSendingVar(Befehl(2), "")
         Next
     End Sub
 

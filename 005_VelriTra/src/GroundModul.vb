@@ -1036,7 +1036,7 @@ Module GroundModul
 
         'Nach der Startpage suchen
         'zerlege passed argument
-        Splitter = Fullpath_To_Check.Split("\"c, "/"c)
+        Splitter = Path.GetFullPath(Fullpath_To_Check).Split("\"c, "/"c)
         'suchet in dir minus letzten split wert nach der .tvl
         If Splitter.Length >= 2 Then
             ' Rebuilds the path from every segment except the last, e.g. "C:\Proj\Start.tvl" gives

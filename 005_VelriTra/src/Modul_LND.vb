@@ -348,7 +348,7 @@ Module Modul_LND
         End If
     End Function
 
-    Public Function readDWordLND(ByVal Station As Byte, ByVal Area As String, ByVal AreaNr As Integer, ByVal Adress As Integer) As Integer
+    Public Function readDWordLND(ByVal Station As Byte, ByVal Area As String, ByVal AreaNr As Integer, ByVal Adress As Integer) As Long
         Dim Daten(3) As Byte
         If PLC(Station).Status.Connected = False Then Exit Function
         If Area = "" Then Exit Function
@@ -359,7 +359,8 @@ Module Modul_LND
         If res2(Station) <> 0 Then
             Exit Function
         Else
-            Return dc(Station).getU32()
+            ' Ein DWord ist vorzeichenlos: die 32 Bit ohne Vorzeichen
+            Return dc(Station).getU32() And &HFFFFFFFFL
         End If
     End Function
 

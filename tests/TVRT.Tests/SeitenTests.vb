@@ -18,8 +18,14 @@ Public Class SeitenTests
 
     <Fact>
     Public Sub Projekt_oeffnen_zeigt_Startseite_in_der_Aufloesung()
-        Dim f = Starten(Anlegen("start.tvp", Start, Zwei))
+        ' Mit dem Pfad relativ zum Arbeitsordner, wie in der README; eine Ablehnung bekäme die Antworten.
+        Dim Tvl = Anlegen("start.tvp", Start, Zwei), Vorher = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Path.GetDirectoryName(Path.GetDirectoryName(Tvl))
+        Dim Rest = Antworten("Yes", Tvl)
+        Dim f = Starten(Path.Combine(Path.GetFileName(Path.GetDirectoryName(Tvl)), "demo.tvl"))
+        Environment.CurrentDirectory = Vorher
         Try
+            Assert.Equal(2, Rest.Count)
             Assert.Same(f, Form1.DefInstance)
             Assert.True(f.Panel_Window.Visible)
             Assert.Equal(New Size(640, 480), f.Size)

@@ -59,11 +59,11 @@ Public Class SpsTests
         Try
             Dim Obj = (From t In Felder.Concat({"Aus", "Ein", "Farbe"}) Select Objekt(f, t)).ToArray()
             Obj(10).Visible = False
-            Schreiben(libnodave.daveDB, 0, &H2, 200, &HFB, &H2E, &HFF, &HFE, &HEE, &H90, &HFD, &HE8, 0, 1, &H11, &H70,
+            Schreiben(libnodave.daveDB, 0, &H2, 200, &HFB, &H2E, &HFF, &HFE, &HEE, &H90, &HFD, &HE8, &HEE, &H6B, &H28, 0,
                       &H24, &H12, &H31, &H23, &H59, &H58, 0, 0, 65, 66, 67, 0, 8, 3, 120, 121, 122)
             Sps().writeBytes(libnodave.daveFlags, 0, 5, 1, {10})
             Assert.True(Verbunden(f))
-            Dim Erwartet = {"1", "200", "-1234", "-70000", "65000", "70000", "2024.12.31 23:59:58", "ABC", "xyz"}
+            Dim Erwartet = {"1", "200", "-1234", "-70000", "65000", "4000000000", "2024.12.31 23:59:58", "ABC", "xyz"}
             Assert.True(Warten(Function() Obj(8).Text = "xyz", 3000))
             Assert.Equal(Erwartet, (From o In Obj.Take(9) Select o.Text).ToArray())
             Assert.False(Obj(9).Visible)
@@ -100,10 +100,11 @@ Public Class SpsTests
     End Sub
 
     <Fact>
-    Public Sub Variable_Steuern_schreibt_festen_Wert()
+    Public Sub Variable_Steuern_schreibt_festen_Wert_toggeln_kehrt_Bit_um()
         Dim f = Starten(Anlegen("start.tvp", Seite("255|1|2|3",
             Element("Button", 10, 10, "Los", "CtrlCmd", "Drücken | Variable Steuern | " & Tags & "Wort | 4711", "CtrlCmd", "Loslassen | Variable Steuern | " & Tags & "Wort | 0"),
-            Element("TextField", 10, 50, "Minus", "CtrlCmd", "Klicken | Variable Steuern | " & Tags & "Gross | -5"))))
+            Element("TextField", 10, 50, "Minus", "CtrlCmd", "Klicken | Variable Steuern | " & Tags & "Gross | -5"),
+            Element("Button", 10, 90, "Um", "CtrlCmd", "Klicken | Boolsche Variable toggeln | " & Tags & "Bit"))))
         Try
             Assert.True(Verbunden(f))
             Assert.True(Warten(Function() Not f.BGWorker_SendVars.IsBusy, 2000))
@@ -113,6 +114,11 @@ Public Class SpsTests
             Maus(Objekt(f, "Los"), "OnMouseUp")
             Assert.Equal({0, 0}, Lesen(8, 2))
             Assert.Equal({&HFF, &HFF, &HFF, &HFB}, Lesen(4, 4))
+            Schreiben(libnodave.daveDB, 0, 0)
+            Maus(Objekt(f, "Um"), "OnMouseClick")
+            Assert.Equal(2, Lesen(0, 1)(0) And 2)
+            Maus(Objekt(f, "Um"), "OnMouseClick")
+            Assert.Equal(0, Lesen(0, 1)(0) And 2)
         Finally
             Schliessen(f)
         End Try
