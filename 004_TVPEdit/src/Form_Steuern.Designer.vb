@@ -27,6 +27,8 @@ Partial Class Form_Steuern
         Me.ComboBox_Seiten = New System.Windows.Forms.ComboBox
         Me.Label_Wert = New System.Windows.Forms.Label
         Me.TextBox_Wert = New System.Windows.Forms.TextBox
+        Me.Label_Steuerwert = New System.Windows.Forms.Label
+        Me.TextBox_Steuerwert = New System.Windows.Forms.TextBox
         Me.Label_Gruppe = New System.Windows.Forms.Label
         Me.ComboBox_Gruppe = New System.Windows.Forms.ComboBox
         Me.Button_Ok = New System.Windows.Forms.Button
@@ -94,9 +96,23 @@ Partial Class Form_Steuern
         Me.TextBox_Wert.Size = New System.Drawing.Size(200, 20)
         Me.TextBox_Wert.TabIndex = 3
         '
+        'Label_Steuerwert
+        '
+        Me.Label_Steuerwert.Location = New System.Drawing.Point(8, 119)
+        Me.Label_Steuerwert.Name = "Label_Steuerwert"
+        Me.Label_Steuerwert.Size = New System.Drawing.Size(80, 16)
+        Me.Label_Steuerwert.Text = "Wert:"
+        '
+        'TextBox_Steuerwert
+        '
+        Me.TextBox_Steuerwert.Location = New System.Drawing.Point(96, 116)
+        Me.TextBox_Steuerwert.Name = "TextBox_Steuerwert"
+        Me.TextBox_Steuerwert.Size = New System.Drawing.Size(200, 20)
+        Me.TextBox_Steuerwert.TabIndex = 4
+        '
         'Label_Gruppe
         '
-        Me.Label_Gruppe.Location = New System.Drawing.Point(8, 119)
+        Me.Label_Gruppe.Location = New System.Drawing.Point(8, 146)
         Me.Label_Gruppe.Name = "Label_Gruppe"
         Me.Label_Gruppe.Size = New System.Drawing.Size(80, 16)
         Me.Label_Gruppe.Text = "Soundgruppe:"
@@ -105,26 +121,26 @@ Partial Class Form_Steuern
         '
         Me.ComboBox_Gruppe.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox_Gruppe.Items.AddRange(New Object() {"", "Gruppe 0", "Gruppe 1", "Gruppe 2", "Gruppe 3", "Gruppe 4", "Gruppe 5", "Gruppe 6", "Gruppe 7", "Gruppe All"})
-        Me.ComboBox_Gruppe.Location = New System.Drawing.Point(96, 116)
+        Me.ComboBox_Gruppe.Location = New System.Drawing.Point(96, 143)
         Me.ComboBox_Gruppe.Name = "ComboBox_Gruppe"
         Me.ComboBox_Gruppe.Size = New System.Drawing.Size(200, 21)
-        Me.ComboBox_Gruppe.TabIndex = 4
+        Me.ComboBox_Gruppe.TabIndex = 5
         '
         'Button_Ok
         '
-        Me.Button_Ok.Location = New System.Drawing.Point(96, 146)
+        Me.Button_Ok.Location = New System.Drawing.Point(96, 173)
         Me.Button_Ok.Name = "Button_Ok"
         Me.Button_Ok.Size = New System.Drawing.Size(98, 25)
-        Me.Button_Ok.TabIndex = 5
+        Me.Button_Ok.TabIndex = 6
         Me.Button_Ok.Text = "OK"
         Me.Button_Ok.UseVisualStyleBackColor = True
         '
         'Button_Cancel
         '
-        Me.Button_Cancel.Location = New System.Drawing.Point(198, 146)
+        Me.Button_Cancel.Location = New System.Drawing.Point(198, 173)
         Me.Button_Cancel.Name = "Button_Cancel"
         Me.Button_Cancel.Size = New System.Drawing.Size(98, 25)
-        Me.Button_Cancel.TabIndex = 6
+        Me.Button_Cancel.TabIndex = 7
         Me.Button_Cancel.Text = "Cancel"
         Me.Button_Cancel.UseVisualStyleBackColor = True
         '
@@ -133,7 +149,7 @@ Partial Class Form_Steuern
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.Gainsboro
-        Me.ClientSize = New System.Drawing.Size(306, 180)
+        Me.ClientSize = New System.Drawing.Size(306, 207)
         Me.Controls.Add(Me.Label_Ausloeser)
         Me.Controls.Add(Me.ComboBox_Ausloeser)
         Me.Controls.Add(Me.Label_Befehl)
@@ -142,6 +158,8 @@ Partial Class Form_Steuern
         Me.Controls.Add(Me.ComboBox_Seiten)
         Me.Controls.Add(Me.Label_Wert)
         Me.Controls.Add(Me.TextBox_Wert)
+        Me.Controls.Add(Me.Label_Steuerwert)
+        Me.Controls.Add(Me.TextBox_Steuerwert)
         Me.Controls.Add(Me.Label_Gruppe)
         Me.Controls.Add(Me.ComboBox_Gruppe)
         Me.Controls.Add(Me.Button_Ok)
@@ -164,6 +182,8 @@ Partial Class Form_Steuern
     Friend WithEvents ComboBox_Seiten As System.Windows.Forms.ComboBox
     Friend WithEvents Label_Wert As System.Windows.Forms.Label
     Friend WithEvents TextBox_Wert As System.Windows.Forms.TextBox
+    Friend WithEvents Label_Steuerwert As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Steuerwert As System.Windows.Forms.TextBox
     Friend WithEvents Label_Gruppe As System.Windows.Forms.Label
     Friend WithEvents ComboBox_Gruppe As System.Windows.Forms.ComboBox
     Friend WithEvents Button_Ok As System.Windows.Forms.Button

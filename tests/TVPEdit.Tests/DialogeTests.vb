@@ -146,24 +146,36 @@ Public Class DialogeTests
         Dim S = CType(Forms.Form_Steuern, Form_Steuern)
         Assert.True(S.Visible)
         Assert.Equal({"", "Start.tvp", "Zwei.tvp"}, S.ComboBox_Seiten.Items.Cast(Of String).OrderBy(Function(t) t).ToArray())
+        S.ComboBox_Ausloeser.SelectedItem = "Klicken"
+        S.ComboBox_Befehl.SelectedItem = "Variable Steuern"
+        S.TextBox_Wert.Text = "PLC1\Tags.txt|Motor.Ein"
+        Using D As New Dialoge(Dialoge.Knopf(DialogResult.OK))
+            S.Button_Ok.PerformClick()
+            Assert.Single(D.Texte)
+        End Using
+        Assert.True(S.Visible)
+        S.TextBox_Steuerwert.Text = "5"
+        S.Button_Ok.PerformClick()
+        Assert.False(S.Visible)
+        Assert.Equal({"Klicken | Variable Steuern | PLC1\Tags.txt|Motor.Ein | 5"}, F.ListBox_Steuern.Items.Cast(Of String).ToArray())
+
+        ' Der nächste Befehl hat nur seine eigenen Teile.
+        Ereignis(F.ListBox_Steuern, "OnMouseDoubleClick", Maus(5, 5))
         S.ComboBox_Ausloeser.SelectedItem = "Drücken"
         S.ComboBox_Befehl.SelectedItem = "Seite laden"
         S.ComboBox_Seiten.SelectedItem = "Zwei.tvp"
         S.Button_Ok.PerformClick()
-        Assert.False(S.Visible)
-        Assert.Equal({"Drücken | Seite laden | Zwei.tvp"}, F.ListBox_Steuern.Items.Cast(Of String).ToArray())
 
         Ereignis(F.ListBox_Steuern, "OnMouseDoubleClick", Maus(5, 5))
         S.ComboBox_Ausloeser.SelectedItem = "Loslassen"
         S.ComboBox_Befehl.SelectedItem = "Sound Abspielen"
-        S.ComboBox_Seiten.SelectedIndex = 0
         S.TextBox_Wert.Text = "ton.wav"
         S.ComboBox_Gruppe.SelectedItem = "Gruppe 1"
         S.Button_Ok.PerformClick()
 
         F.ToolStripButton_Save.PerformClick()
         F = Starten(P & "Pages/Start.tvp")
-        Assert.Equal({"Drücken | Seite laden | Zwei.tvp", "Loslassen | Sound Abspielen | ton.wav | Gruppe 1"},
+        Assert.Equal({"Klicken | Variable Steuern | PLC1\Tags.txt|Motor.Ein | 5", "Drücken | Seite laden | Zwei.tvp", "Loslassen | Sound Abspielen | ton.wav | Gruppe 1"},
                      GroundModul.ExtButton(0).ControlCommandos.Cast(Of String).ToArray())
     End Sub
 
