@@ -44,7 +44,7 @@ namespace Stubs
             {
                 Stop();
                 fileName = value ?? "";
-                duration = 0;
+                duration = position = 0;
                 SetOpenState(nsClosed);
                 if (fileName == "") return;
                 try { duration = WavLength(fileName); }
