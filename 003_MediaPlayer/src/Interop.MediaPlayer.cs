@@ -159,7 +159,7 @@ namespace MediaPlayer
 
                     // The count is captured before the loop. This is sound only because the loop
                     // breaks right after the single RemoveAt.
-                    cnt = m_aEventSinkHelpers.Count;
+                    cnt = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                     for (index = 0; index < cnt; index++)
                     {
                         _IRadioPlayerEvents_SinkHelper sink = (_IRadioPlayerEvents_SinkHelper)m_aEventSinkHelpers[index];
