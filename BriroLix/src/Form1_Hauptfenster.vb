@@ -167,10 +167,10 @@ Partial Public Class Form1
         ProjectDir = ""
         ' ProjectDir is every path segment except the file name, each ending in "\". For example,
         ' "C:\Proj\a.tvl" gives "C:\Proj\".
-        Dim SplitGates() As String = Split(Replace(SaveFileDialog1.FileName, "/", "\"), "\")
+        Dim SplitPath() As String = Split(Replace(SaveFileDialog1.FileName, "/", "\"), "\")
 
-        For y = 0 To UBound(SplitGates) - 1
-            ProjectDir = ProjectDir & SplitGates(y) & "\"
+        For y = 0 To UBound(SplitPath) - 1
+            ProjectDir = ProjectDir & SplitPath(y) & "\"
         Next
 
         'Schreibt alle Variablen die vom Launcher verwendet werden
@@ -233,11 +233,11 @@ Partial Public Class Form1
         Dim y As Integer
 
         ProjectDir = ""
-        Dim SplitGates() As String = Split(Replace(ProjectFile, "/", "\"), "\")
+        Dim SplitPath() As String = Split(Replace(ProjectFile, "/", "\"), "\")
 
 
-        For y = 0 To UBound(SplitGates) - 1
-            ProjectDir = ProjectDir & SplitGates(y) & "\"
+        For y = 0 To UBound(SplitPath) - 1
+            ProjectDir = ProjectDir & SplitPath(y) & "\"
         Next
 
         ' CheckProjectDir runs before OpenTVL, and PageCombo_Refresh runs after both, so the page

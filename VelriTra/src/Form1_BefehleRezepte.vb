@@ -224,7 +224,7 @@ Partial Public Class Form1
         ' is not reloaded then. Callers must set it back to False before calling this.
         If RezCancel = True Then Exit Sub
         Dim Ax As String
-        Dim ALonk As String = ""
+        Dim RezName As String = ""
         Dim x As Integer
         Dim nrezepte As Integer
         Dim rezlock As Byte
@@ -255,16 +255,16 @@ Partial Public Class Form1
             ' With a count of 0 the loop does not run and the list stays empty.
             For x = 1 To nrezepte
                 'näste Rez Record holen
-                FileGet(2, ALonk, 7 + (x * 3), False) 'Rezeptname
+                FileGet(2, RezName, 7 + (x * 3), False) 'Rezeptname
                 FileGet(2, rezlock, 9 + (x * 3)) 'RezeptSperre/Übernommen
 
                 ' The handlers use these flag values: 0 deleted, 1 saved with data, 2 opens
                 ' without loading data, 3 locked. Only 1 and 2 are listed here. The " *" that
                 ' marks flag 2 is stripped again wherever names are compared.
                 If rezlock = 1 Then
-                    RezCombo.Items.Add(ALonk)
+                    RezCombo.Items.Add(RezName)
                 ElseIf rezlock = 2 Then
-                    RezCombo.Items.Add(ALonk & " *")
+                    RezCombo.Items.Add(RezName & " *")
                 End If
 
             Next
@@ -290,7 +290,7 @@ Partial Public Class Form1
         If RezPower = True Then Exit Sub
 
         Dim n As Integer
-        Dim ALonk As String = ""
+        Dim RezName As String = ""
         Dim AnzRezepte As Integer
         Dim rezlock As Byte
 
@@ -316,10 +316,10 @@ Partial Public Class Form1
 
             For n = 1 To AnzRezepte
                 'näste Rez Record holen
-                FileGet(1, ALonk, 7 + (n * 3), False) 'Rezeptname
+                FileGet(1, RezName, 7 + (n * 3), False) 'Rezeptname
                 ' The " *" list suffix is removed before comparing. A matching name with flag 0 or
                 ' 3 is passed over, so the search goes on and ends in "Rezept nicht vorhanden".
-                If Replace(RezCombo.Text, " *", "") = ALonk Then
+                If Replace(RezCombo.Text, " *", "") = RezName Then
                     FileGet(1, rezlock, 9 + (n * 3)) 'RezeptSperre/Übernommen
                     ' Flag 2 only clears the form. Flag 1 clears it and then loads the data by
                     ' recipe number n.
@@ -370,7 +370,7 @@ Partial Public Class Form1
         Dim rezistvorhanden As Boolean
         Dim anzrezepte As Integer
         Dim rezlock As Byte
-        Dim ALonk As String = ""
+        Dim RezName As String = ""
 
         Try
 
@@ -401,8 +401,8 @@ Partial Public Class Form1
             'Prüfen ob Rez vorhanden
             For n = 1 To anzrezepte
 
-                FileGet(1, ALonk, 7 + (n * 3), False) 'Rezeptname
-                If ALonk = RezCombo.Text Then
+                FileGet(1, RezName, 7 + (n * 3), False) 'Rezeptname
+                If RezName = RezCombo.Text Then
                     'Rezept ist vorhanden
                     rezistvorhanden = True
 
@@ -459,15 +459,15 @@ Partial Public Class Form1
             ' RezDataSpeichern. A restored deleted name therefore also ends up with flag 1.
             For n = 1 To anzrezepte
 
-                FileGet(1, ALonk, 7 + (n * 3), False) 'Rezeptname
-                If Replace(RezCombo.Text, " *", "") = ALonk Then
+                FileGet(1, RezName, 7 + (n * 3), False) 'Rezeptname
+                If Replace(RezCombo.Text, " *", "") = RezName Then
                     FilePut(1, 1, 9 + (n * 3)) 'RezeptSperre/Übernommen Weder entsperren
                     FileClose(1)
                     RezDataSpeichern(n)
                     Rez_Save.BorderStyle = BorderStyle.None
-                    RezIsOpen.Text = ALonk
+                    RezIsOpen.Text = RezName
                     'Rezeptname unter aktuell geladene wieder ins Textfeld damit sowohl der Kopf als auch die Aktuellen Dateien automatisch übernommen werden
-                    RezCombo.Text = ALonk
+                    RezCombo.Text = RezName
                     ' This reloads the list with the new flag. RezCancel must already be False
                     ' here, or Open_RezDB returns at once.
                     Open_RezDB()
@@ -494,7 +494,7 @@ Partial Public Class Form1
         If RezPower = True Then Exit Sub
         Dim n As Integer
         Dim anzrezepte As Integer
-        Dim ALonk As String = ""
+        Dim RezName As String = ""
 
         Try
 
@@ -513,8 +513,8 @@ Partial Public Class Form1
 
             For n = 1 To anzrezepte
 
-                FileGet(1, ALonk, 7 + (n * 3), False) 'Rezeptname
-                If Replace(RezCombo.Text, " *", "") = ALonk Then
+                FileGet(1, RezName, 7 + (n * 3), False) 'Rezeptname
+                If Replace(RezCombo.Text, " *", "") = RezName Then
 
                     RezCancel = True
                     shoutout = MsgBox("Soll das Rezept <" & RezCombo.Text & "> gelöscht werden?", vbYesNo)

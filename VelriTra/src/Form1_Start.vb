@@ -522,25 +522,25 @@ Partial Public Class Form1
 
     Private Sub TopLabel_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
 
-        Dim ActiveControl As Control
-        ActiveControl = CType(sender, Control)
+        Dim Sender_Control As Control
+        Sender_Control = CType(sender, Control)
 
         ' Tag holds the label's index into ExtLabel; labels past NextFreeIndex(TopLabel) - 1 are
         ' ignored.
-        If ActiveControl.Tag > NextFreeIndex(TopLabel) - 1 Then
+        If Sender_Control.Tag > NextFreeIndex(TopLabel) - 1 Then
             Exit Sub
         End If
 
         Dim i As Integer
-        For i = 0 To ExtLabel(ActiveControl.Tag).ControlCommandos.Count - 1
+        For i = 0 To ExtLabel(Sender_Control.Tag).ControlCommandos.Count - 1
 
             ' An empty command ends the list, so later entries never run.
-            If ExtLabel(ActiveControl.Tag).ControlCommandos(i) = "" Then Exit For
+            If ExtLabel(Sender_Control.Tag).ControlCommandos(i) = "" Then Exit For
 
             Dim akt_cmd() As String
             ' Each command has fields split on " | "; the first field is the trigger, and only
             ' "Drücken" runs here.
-            akt_cmd = Split(ExtLabel(ActiveControl.Tag).ControlCommandos(i), " | ")
+            akt_cmd = Split(ExtLabel(Sender_Control.Tag).ControlCommandos(i), " | ")
 
             If akt_cmd(0) = "Drücken" Then SteuernCommando(akt_cmd)
 
