@@ -62,11 +62,10 @@ Partial Public Class Form1
                 'Variabeln eintragen aus der DB (Muss aus dem Array "STEUERN" heraus zugewiesen werden)
                 'Programm starten
                 If IO.File.Exists(CmdString.GetValue(2)) Then
-                    Dim Start As String
                     ' File.Exists checks element 2 as a whole, so it must be the bare path of an
                     ' existing file; appended arguments make the check fail. The process id that
-                    ' Shell returns is not used further.
-                    Start = (Shell(CmdString.GetValue(2), AppWinStyle.NormalFocus))
+                    ' Shell returns is not used.
+                    Shell(CmdString.GetValue(2), AppWinStyle.NormalFocus)
                 Else
                     LabelInfo = "Programm nicht gefunden. (" & CmdString.GetValue(2) & ")"
                 End If
@@ -173,14 +172,12 @@ Partial Public Class Form1
             stopLNDall()
             End
         End If
-        Dim stringsound As String
 
         'Runtime für Normalen Seitenwechsel vorbereiten
         'Seite laden (Seitenwechsel)
         If LastPageLoad <> "" Then
             'Sounds anhalten
-            stringsound = "Gruppe All"
-            sndstop(stringsound)
+            sndstop("Gruppe All")
             'Bilder, Controlls und weiteres entfernen
             '####################################Bild###############################################
             Panel_Window.BackgroundImage = Nothing

@@ -18,10 +18,8 @@ Partial Public Class Form1
 
         XMLstrFileData = "" 'alte Daten löschen
         XMLdoc.Load(ErrTableFile)
-        Dim Root As XmlElement = XMLdoc.DocumentElement
-
         'Alle XML Tags durchgehen
-        XMLDurchlauf(Root)
+        XMLDurchlauf(XMLdoc.DocumentElement)
 
         'alte Daten löschen
         ErrCount = -1

@@ -419,13 +419,11 @@ Partial Public Class Form1
 
 
         Dim xml As New System.Xml.XmlDocument()
-        Dim ListTag As System.Xml.XmlElement
         ' Cleared because XMLDurchlauf's result is read back from this shared field.
         XMLstrFileData = ""
 
         xml.Load(LauncherFile)
-        ListTag = xml.DocumentElement
-        XMLDurchlauf(ListTag)
+        XMLDurchlauf(xml.DocumentElement)
         ' Entries are separated by "<br>", and each entry is split at "|=|" into key and value.
         Values = Split(XMLstrFileData, "<br>")
 
@@ -453,7 +451,7 @@ Partial Public Class Form1
 
             ElseIf ValuesInner(0) = "Fullscreen" Then
                 If ValuesInner.Length = 2 Then
-                    ProjFileInfo.Fullscreen = CStr(ValuesInner(1))
+                    ProjFileInfo.Fullscreen = ValuesInner(1)
                 End If
             ElseIf ValuesInner(0) = "Startpage" Then
                 If ValuesInner.Length = 2 Then
@@ -503,13 +501,12 @@ Partial Public Class Form1
         Dim configSplit() As String
 
         Dim xml As New System.Xml.XmlDocument()
-        Dim ListTag As System.Xml.XmlElement
         Dim HowMuchPLC As Integer
 
         v = -1
         ' The upper bound is the number of tag folders minus one, so each folder gets one slot.
         ' With no folders it is -1 and the arrays are empty.
-        HowMuchPLC = CInt((System.IO.Directory.GetDirectories(MyProjectDirectory & SubDirectory.Tags).Length - 1))
+        HowMuchPLC = System.IO.Directory.GetDirectories(MyProjectDirectory & SubDirectory.Tags).Length - 1
 
         Erase PLC
         ReDim PLC(HowMuchPLC)
@@ -528,8 +525,7 @@ Partial Public Class Form1
             If System.IO.File.Exists(f & "\config.tvplc") = True Then
                 XMLstrFileData = ""
                 xml.Load(f & "\config.tvplc")
-                ListTag = xml.DocumentElement
-                XMLDurchlauf(ListTag)
+                XMLDurchlauf(xml.DocumentElement)
                 PLCDataArray = Split(XMLstrFileData, "<br>")
                 For i = 0 To PLCDataArray.Length - 1
                     PLCDataArrayInner = Split(PLCDataArray(i), "|=|")
@@ -548,7 +544,7 @@ Partial Public Class Form1
                         End If
                     ElseIf PLCDataArrayInner(0) = "ComPort" Then
                         If PLCDataArrayInner.Length = 2 Then
-                            PLC(v).ComPort = CStr(PLCDataArrayInner(1))
+                            PLC(v).ComPort = PLCDataArrayInner(1)
                         End If
                     ElseIf PLCDataArrayInner(0) = "Baud" Then
                         If PLCDataArrayInner.Length = 2 Then

@@ -37,8 +37,7 @@ Partial Public Class Form1
         XmlPage.XmlResolver = Nothing
         XmlPage.Load(PageFile)
 
-        Dim elem As System.Xml.XmlElement = XmlPage.DocumentElement
-        XMLDurchlauf(elem)
+        XMLDurchlauf(XmlPage.DocumentElement)
 
         ' Records are separated by "<br>", and key and value inside a record by "|=|". For example
         ' "PageName|=|Main" splits into "PageName" and "Main".

@@ -386,8 +386,6 @@ Partial Public Class Form1
 
     Private Sub BGWorker_ConnectPLC_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BGWorker_ConnectPLC.DoWork
 
-        Dim x As Byte
-
         'Für jede PLN einen Verbindungsversuch starten
         For i As Byte = 0 To PLC.Length - 1
             ' Entries with no name or with ConnectionTyp 0 are never connected.
@@ -398,7 +396,7 @@ Partial Public Class Form1
                     If My.Computer.Network.Ping(PLC(i).IPAdresse) = True Then
 
                         'Einleiten der Verbindung
-                        startLND(CByte(i), PLC(i).ConnectionTyp, PLC(i).ComPort, PLC(i).Baud, PLC(i).Parity, PLC(i).MPIAdresse, PLC(i).IPAdresse, PLC(i).RackNr, PLC(i).SlotNr)
+                        startLND(i, PLC(i).ConnectionTyp, PLC(i).ComPort, PLC(i).Baud, PLC(i).Parity, PLC(i).MPIAdresse, PLC(i).IPAdresse, PLC(i).RackNr, PLC(i).SlotNr)
 
                         'Status Label aktuallisieren
                         If PLC(i).Status.Connected = True Then
@@ -414,7 +412,7 @@ Partial Public Class Form1
                 ElseIf PLC(i).Status.Connected = True Then
 
                     ' TEST, M0.0 auslesen
-                    x = readBitLND(CByte(i), "M", 0, 0, 0)
+                    readBitLND(i, "M", 0, 0, 0)
 
                 End If
             End If

@@ -1047,10 +1047,7 @@ Module GroundModul
 
             If Directory.Exists(MyProjektfile) Then
 
-                Dim files As String() = _
-                    Directory.GetFiles(MyProjektfile)
-
-                For Each file As String In files
+                For Each file As String In Directory.GetFiles(MyProjektfile)
                     If InStr(LCase(file), ".tvl") > 0 Then
                         MyRückgabe = MyProjektfile
                     End If
@@ -1086,9 +1083,7 @@ Module GroundModul
             XMLstrFileData = "" 'Vorsichtshalber auf ""
 
             docXML.Load(MyProjectDirectory & SubDirectory.Pages & "ColorSets.csf")
-            Dim xmlElem As XmlElement = docXML.DocumentElement
-
-            XMLDurchlauf(xmlElem)
+            XMLDurchlauf(docXML.DocumentElement)
 
             Dim CurColorSet As ColorSetFile
             Dim CurLines() As String
@@ -1544,7 +1539,7 @@ Module GroundModul
                 bis = IFileStream.Length
             End If
 
-            ReDim Puffer(Convert.ToInt64(bis - von - 1))
+            ReDim Puffer(bis - von - 1)
 
             IFileStream.Read(Puffer, von, bis - von - 1)
 
@@ -1584,7 +1579,7 @@ Module GroundModul
 
         Catch
             'Mit If OK abfangen sonst Programmabbruch
-            Return CInt(Ersatz)
+            Return Ersatz
         End Try
 
     End Function

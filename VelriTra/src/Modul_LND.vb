@@ -90,7 +90,7 @@ Module Modul_LND
             ' initAdapter and connectPLC both report success as 0. Any other value is passed to
             ' daveStrerror for the error text.
             If res(Station) = 0 Then
-                dc(Station) = New daveConnection(di(Station), plcMPI, CInt(Rack), CInt(Slot))
+                dc(Station) = New daveConnection(di(Station), plcMPI, Rack, Slot)
                 LND_Level = "7." & ConnectType & "." & Station
                 res(Station) = dc(Station).connectPLC()
                 LND_Level = "8." & ConnectType & "." & Station & "." & res(Station)
@@ -258,7 +258,7 @@ Module Modul_LND
         Else
             ' Bytes 0..5 give year, month, day, hour, minute and second, with the year offset by
             ' 2000. Bytes 6 and 7 are read but not used.
-            DatenString = CInt(2000 + Hex2Dez(Daten(0))) & "." & _
+            DatenString = (2000 + Hex2Dez(Daten(0))) & "." & _
                         Hex2Dez(Daten(1)) & "." & _
                         Hex2Dez(Daten(2)) & " " & _
                         Hex2Dez(Daten(3)) & ":" & _
@@ -424,13 +424,11 @@ Module Modul_LND
 
     Public Function writeByteLND(ByVal Station As Byte, ByVal Area As String, ByVal AreaNr As Integer, ByVal Adress As Integer, ByVal Value As Integer) As Boolean
         Dim Daten(0) As Byte
-        Dim Zaehler As Single
         Dim Byte_Z As Byte
-        Zaehler = Value
         Dim Carry As Byte
         ' Only the second byte produced by conv_in2by is written. The conversion runs before the
         ' connection check.
-        conv_in2by(Zaehler, Byte_Z, Daten(0))
+        conv_in2by(Value, Byte_Z, Daten(0))
         If PLC(Station).Status.Connected = False Then Exit Function
         If Area = "" Then Exit Function
         If Area = "DB" Then res2(Station) = dc(Station).writeBytes(daveDB, AreaNr, Adress, 1, Daten)
