@@ -462,11 +462,11 @@ Partial Public Class Form1
             Dim antwort As String
             antwort = MsgBox("Es kann keine Visualisierung gestartet werden ohne eine 'tvl' Datei." & Chr(13) & "Wollen sie nochmals versuche eine andere 'tvl' Datei zu öffen?", MsgBoxStyle.YesNo)
 
-            ' MsgBox returns 7 for No, which ends the program, and 6 for Yes, which reopens the
-            ' dialog and returns before the empty name reaches OpenRoutine.
-            If antwort = 7 Then
+            ' No ends the program; Yes reopens the dialog and returns before the empty name
+            ' reaches OpenRoutine.
+            If antwort = vbNo Then
                 End
-            ElseIf antwort = 6 Then
+            ElseIf antwort = vbYes Then
                 Open_BriroLix()
                 Exit Sub
             End If
@@ -505,9 +505,9 @@ Partial Public Class Form1
             "Es sind nicht alle dafür erforderlichen Dateien vorhanden." & Chr(13) & _
             "Wollen sie nochmals versuche eine andere 'tvl' Datei zu öffen?", MsgBoxStyle.YesNo)
 
-            If antwort = 7 Then
+            If antwort = vbNo Then
                 End
-            ElseIf antwort = 6 Then
+            ElseIf antwort = vbYes Then
                 Open_BriroLix()
                 Exit Sub
             End If
