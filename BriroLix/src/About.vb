@@ -7,8 +7,7 @@ Public Class About
 
     Private Sub About_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Me.Visible Then
-            Dim filePath As String = Application.StartupPath & "\PelvavioArch.mass"
-            Me.shwFlashplayer.Movie = filePath
+            Me.shwFlashplayer.Movie = Application.StartupPath & "\PelvavioArch.mass"
             Me.shwFlashplayer.SetVariable("Selector", "PelvavioIntro")
             Me.shwFlashplayer.Loop = False
             Me.shwFlashplayer.Play()

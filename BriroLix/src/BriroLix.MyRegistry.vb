@@ -4,11 +4,10 @@ Module MyRegistry
         ' Creates the key if it does not exist.
         ' Test if key exists.
         Dim rkRoot As RegistryKey = Registry.ClassesRoot
-        Dim rkSubKey As RegistryKey
         If IsKey(sKey) = True Then Exit Sub
         ' If it does not exist, build it.
         Try
-            rkSubKey = rkRoot.CreateSubKey(sKey)
+            rkRoot.CreateSubKey(sKey)
         Catch
         End Try
     End Sub
@@ -71,11 +70,9 @@ Module MyRegistry
         ' Just returns the value stored in sKey & sEntry.
         Dim rkRoot As RegistryKey = Registry.ClassesRoot
         Dim rkSubKey As RegistryKey
-        Dim sValue As String
         Try
             rkSubKey = rkRoot.OpenSubKey(sKey, True)
-            sValue = rkSubKey.GetValue(sEntry).ToString
-            Return sValue
+            Return rkSubKey.GetValue(sEntry).ToString
         Catch
             ' A missing key or entry also returns "", so it cannot be told apart from an empty
             ' stored value.

@@ -160,8 +160,6 @@ Partial Public Class Form1
         If IsOpenOrNew = True Then Clear_All()
 
         Dim y As Integer
-        Dim x As Short
-        x = FreeFile()
 
         'Erstellen den Projektpfad ohne Datei 
         ProjectDir = ""

@@ -280,7 +280,6 @@ Partial Public Class Form1
     Private Sub OpenTVL()
 
         Dim XmlDoc As New Xml.XmlDocument
-        Dim HauptElement As Xml.XmlElement
         Dim XMLNode As String() = Nothing
         Dim Auflösung As String()
         Dim Treffer As String()
@@ -293,9 +292,8 @@ Partial Public Class Form1
         ' With no resolver, Load does not fetch external DTDs or entities named in the file.
         XmlDoc.XmlResolver = Nothing
         XmlDoc.Load(ProjectFile)
-        HauptElement = XmlDoc.DocumentElement
 
-        Call XMLDurchlauf(HauptElement)
+        Call XMLDurchlauf(XmlDoc.DocumentElement)
 
         ' Entries are separated by "<br>" and have the form "Name|=|Value".
         XMLNode = Split(XMLstrFileData, "<br>")
@@ -359,7 +357,6 @@ Partial Public Class Form1
     Private Sub OpenPLCTable(ByVal Ort As String)
 
         Dim XmlDoc As New Xml.XmlDocument
-        Dim HauptElement As Xml.XmlElement
         Dim XMLNode As String() = Nothing
         Dim Treffer As String()
         Dim i As Integer
@@ -368,9 +365,8 @@ Partial Public Class Form1
 
         XmlDoc.XmlResolver = Nothing
         XmlDoc.Load(Ort & "\" & "config.tvplc")
-        HauptElement = XmlDoc.DocumentElement
 
-        Call XMLDurchlauf(HauptElement)
+        Call XMLDurchlauf(XmlDoc.DocumentElement)
 
         XMLNode = Split(XMLstrFileData, "<br>")
 

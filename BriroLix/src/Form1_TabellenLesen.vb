@@ -221,8 +221,7 @@ Partial Public Class Form1
         ' XMLDurchlauf only appends, so the buffer is cleared first.
         XMLstrFileData = ""
         objDoc.Load(ErrFile)
-        Dim elem As System.Xml.XmlElement = objDoc.DocumentElement
-        XMLDurchlauf(elem)
+        XMLDurchlauf(objDoc.DocumentElement)
         ' The split leaves an empty last entry after the final "<br>", which matches no key. Text
         ' containing "<br>" or "|=|" breaks its record, and the Length = 2 checks then drop it.
         Dim XMLstrFile() As String = Split(XMLstrFileData, "<br>")

@@ -142,7 +142,7 @@ Module GroundModul
             ' bis = 0 stands for the end of the file. For example, a 1000-byte file with von = 0
             ' gives a 1000-byte buffer and a read count of 1000.
             If bis = 0 Then bis = filein.Length
-            ReDim Puffer(CInt(Convert.ToInt64(bis - von - 1)))
+            ReDim Puffer(CInt(bis - von - 1))
             filein.Read(Puffer, CInt(von), CInt(bis - von))
             ' The MemoryStream stays open, because a Bitmap built from a stream needs that stream
             ' for as long as the image lives.
