@@ -53,7 +53,7 @@ Partial Public Class Form1
         Dim SteuerDir As String() = Directory.GetDirectories(ProjectDir & "Tags\")
 
         If TextBox13.Text = "" Then
-            shoutout = MsgBox("Steuerungseinstellungen können nicht ohne Name gespeichert werden.", 64)
+            shoutout = MsgBox("Steuerungseinstellungen können nicht ohne Name gespeichert werden.", MsgBoxStyle.Information)
         Else
             ' Slot 0 holds the controller name, slot 1 the number of the checked radio button (1
             ' to 8), and slots 2 to 8 the field values in this order; SavePLCTable receives them
@@ -109,7 +109,7 @@ Partial Public Class Form1
         Dim SteuerDir As String() = Directory.GetDirectories(ProjectDir & "Tags\")
 
         If TextBox13.Text = "" Then
-            shoutout = MsgBox("Steuerungseinstellungen können nicht ohne Name gespeichert werden.", 64)
+            shoutout = MsgBox("Steuerungseinstellungen können nicht ohne Name gespeichert werden.", MsgBoxStyle.Information)
         Else
             Dim xy As Byte : Dim ms As String()
             ' An exception here, including an overflow of the Byte counter once there are more
@@ -121,7 +121,7 @@ Partial Public Class Form1
 
                     ' A folder is a duplicate when its last path segment equals the entered name.
                     If TextBox13.Text = ms(ms.Length - 1) Then
-                        shoutout = MsgBox("Steuerungsname ist bereits vorhanden.", 64)
+                        shoutout = MsgBox("Steuerungsname ist bereits vorhanden.", MsgBoxStyle.Information)
                         ' Skips saving and the form reset, so the entered settings stay on screen
                         ' for correction.
                         GoTo NoSave

@@ -122,7 +122,7 @@ Partial Public Class Form1
         Cursor.Current = Cursors.WaitCursor
         ' Returns before anything is written, so an existing page is left untouched.
         If System.IO.File.Exists(ProjectSaveFile) Then
-            MsgBox("Die Seite kann nicht erstellt werden." & Chr(13) & Chr(10) & "Eine Seite mit dem Namen besteht bereits.", MsgBoxStyle.Information, "Die Seite kann nicht erstellt werden.")
+            MsgBox("Die Seite kann nicht erstellt werden." & vbCrLf & "Eine Seite mit dem Namen besteht bereits.", MsgBoxStyle.Information, "Die Seite kann nicht erstellt werden.")
             Cursor.Current = Cursors.Default
             Exit Sub
         End If
