@@ -9,8 +9,7 @@ Public Class About
     End Sub
 
     Private Sub About_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim FN2 As String = Application.StartupPath & "\Pumpe.swf"
-        AxShockwaveFlash2.Movie = FN2
+        AxShockwaveFlash2.Movie = Application.StartupPath & "\Pumpe.swf"
         ' Hex does not pad, so each colour component must be 16 or more to give six digits; the
         ' Silver back colour meets this.
         AxShockwaveFlash2.BGColor = Hex(Me.BackColor.R) & Hex(Me.BackColor.G) & Hex(Me.BackColor.B)
@@ -24,8 +23,7 @@ Public Class About
 
     Private Sub About_VisibleChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.VisibleChanged
         If Me.Visible Then
-            Dim FN1 As String = Application.StartupPath & "\PelvavioArch.mass"
-            AxShockwaveFlash1.Movie = FN1
+            AxShockwaveFlash1.Movie = Application.StartupPath & "\PelvavioArch.mass"
             AxShockwaveFlash1.SetVariable("Selector", "PelvavioIntro")
             AxShockwaveFlash1.Loop = False
             AxShockwaveFlash1.Play()

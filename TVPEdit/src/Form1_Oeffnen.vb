@@ -25,8 +25,7 @@ Partial Public Class Form1
 
         XMLDoc.Load(ProjectSaveFile)
 
-        Dim elements As XmlElement = XMLDoc.DocumentElement
-        XMLDurchlauf(elements)
+        XMLDurchlauf(XMLDoc.DocumentElement)
 
         ' Records are separated by "<br>", key and value by "|=|", and compound values by "|". For
         ' example, "Position_X|=|120" sets the X position of the current control. An empty record,
@@ -454,9 +453,9 @@ Partial Public Class Form1
         TextBox_Seiten_Hohe.Text = Pages.PageHeight
 
         ' Only "1" and "0" change the loop checkbox; any other value leaves it as it was.
-        If Pages.BackgroundSoundAttrib = CDbl("1") Then
+        If Pages.BackgroundSoundAttrib = 1 Then
             CheckBox_Page_SoundLoop.Checked = True
-        ElseIf Pages.BackgroundSoundAttrib = CDbl("0") Then
+        ElseIf Pages.BackgroundSoundAttrib = 0 Then
             CheckBox_Page_SoundLoop.Checked = False
         End If
         ' 3 and 0 are ImageLayout.Stretch and ImageLayout.None. Tile, Center and Zoom leave both

@@ -35,7 +35,6 @@ Partial Public Class Form1
         End If
 
         Try
-            Dim xmlStr As String
             Dim NodeCtr As Integer
             Dim strSplitStr() As String
             Dim XmlDocTVPSource As New XmlDocument
@@ -51,10 +50,9 @@ Partial Public Class Form1
             Dim XmlElement_MatrixLED(0 To 30) As XmlElement
 
             'Baum erstellen
-            xmlStr = "<?xml version='1.0' encoding=""ISO-8859-1""?><BriroLix_Pagefile/>"
             ' XmlDocument.Save also uses the ISO-8859-1 encoding from this declaration when it
             ' writes to a path.
-            XmlDocTVPSource.LoadXml(xmlStr)
+            XmlDocTVPSource.LoadXml("<?xml version='1.0' encoding=""ISO-8859-1""?><BriroLix_Pagefile/>")
 
             Dim xmlNodeTVPSource_Page As XmlElement = XmlDocTVPSource.CreateElement("Page")
 

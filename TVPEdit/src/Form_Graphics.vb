@@ -27,8 +27,7 @@ Public Class Form_Graphics
 
                     ' Key is the full path, text only the file name; selection and OK rebuild the
                     ' path from the text, so the graphics subdirectory must end with a separator.
-                    Dim clsHandle As TreeNode = TreeView_Graphics.Nodes.Add(dr, teil(teil.Length - 1))
-                    clsHandle = Nothing
+                    TreeView_Graphics.Nodes.Add(dr, teil(teil.Length - 1))
                 Next
 
             End If

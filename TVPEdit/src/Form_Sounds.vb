@@ -18,7 +18,6 @@ Public Class Form_Sounds
 
                 Dim dateiinfo As SHFILEINFO = New SHFILEINFO
                 Dim teile As String()
-                Dim node As TreeNode
                 Dim datei As String
 
                 TreeView_Sounds.Nodes.Clear()
@@ -29,8 +28,7 @@ Public Class Form_Sounds
                     teile = Split(Replace(datei, "/", "\"), "\")
                     ' The key holds the full path and the text only the name after the last
                     ' backslash; other handlers join the folder with that text again.
-                    node = TreeView_Sounds.Nodes.Add(datei, teile(teile.Length - 1))
-                    node = Nothing
+                    TreeView_Sounds.Nodes.Add(datei, teile(teile.Length - 1))
                 Next
             End If
         End If

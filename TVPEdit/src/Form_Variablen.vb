@@ -54,8 +54,6 @@ Public Class Form_Variablen
             Directory.Exists(ProjectDirectory & SubDirectory.Tags) Then
 
             Dim tmpArr() As String = Directory.GetDirectories(ProjectDirectory & SubDirectory.Tags)
-            Dim ID1 As IntPtr
-            Dim ID2 As IntPtr
             Dim fi As New SHFILEINFO()
             TreeView_PLCs.Nodes.Clear()
             TreeView_PLCs.ImageList = ImageList1
@@ -63,9 +61,8 @@ Public Class Form_Variablen
             fi.szTypeName = New String(vbNullChar, 80)
 
             For Each DirItem As String In tmpArr
-                ID1 = SHGetFileInfo(DirItem, 0, fi, Marshal.SizeOf(fi), SHGFI_ICON Or SHGFI_SMALLICON)        'Pfad Icon bestimmen
-                Dim OrdnerSym As Icon = Icon.FromHandle(fi.hIcon)
-                ImageList1.Images.Add(OrdnerSym)                                                            'Pfad Icon übergeben
+                SHGetFileInfo(DirItem, 0, fi, Marshal.SizeOf(fi), SHGFI_ICON Or SHGFI_SMALLICON)              'Pfad Icon bestimmen
+                ImageList1.Images.Add(Icon.FromHandle(fi.hIcon))                                            'Pfad Icon übergeben
                 nIndex2 += 1                                                                                'Symbol zuweisung
                 Dim FolderTemp() As String = Split(Replace(DirItem, "/", "\"), "\")
                 ' The image index is the count of icons added so far minus one. nIndex2 is never
@@ -75,9 +72,8 @@ Public Class Form_Variablen
                 PLCTN.Tag = nIndex2 - 1
 
                 For Each Datei As String In Directory.GetFiles(DirItem)                                     'Pfad Dateien auslesen
-                    ID2 = SHGetFileInfo(Datei, 0, fi, Marshal.SizeOf(fi), SHGFI_ICON Or SHGFI_SMALLICON)    'File Icon bestimmen
-                    Dim Filesym As Icon = Icon.FromHandle(fi.hIcon)                                         'File Icon übergeben
-                    ImageList1.Images.Add(Filesym)
+                    SHGetFileInfo(Datei, 0, fi, Marshal.SizeOf(fi), SHGFI_ICON Or SHGFI_SMALLICON)          'File Icon bestimmen
+                    ImageList1.Images.Add(Icon.FromHandle(fi.hIcon))                                        'File Icon übergeben
                     ' This counts up even for the skipped config and alarm files, because their
                     ' icon is already in ImageList1 and the count has to stay equal to it.
                     nIndex2 += 1

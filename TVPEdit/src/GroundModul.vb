@@ -115,10 +115,7 @@ Module GroundModul
         XMLstrFileData = ""
 
         XML_Document.Load(ProjectFile)
-        Dim root As XmlElement
-        root = XML_Document.DocumentElement
-
-        XMLDurchlauf(root)
+        XMLDurchlauf(XML_Document.DocumentElement)
 
         ' Element text that itself contains "<br>" is split here as well.
         ZeilenAufbau = Split(XMLstrFileData, "<br>")
@@ -235,10 +232,7 @@ Module GroundModul
             XMLstrFileData = ""
 
             XML_Document.Load(MyProjectDirectory & SubDirectory.Pages & "ColorSets.csf")
-            Dim root As XmlElement
-            root = XML_Document.DocumentElement
-
-            XMLDurchlauf(root)
+            XMLDurchlauf(XML_Document.DocumentElement)
 
             Dim FreeIndex As Integer
             Dim ZeilenAufbau() As String = Split(XMLstrFileData, "<br>")
@@ -1009,7 +1003,7 @@ Module GroundModul
         Zahl = (1 + Mnt) * (2 ^ (Exp - 127))
 
         If Neg = True Then Zahl -= (2 * Zahl)
-        BCV_Ergebniss = Format(CDbl(Zahl), "0.0")
+        BCV_Ergebniss = Format(Zahl, "0.0")
 
     End Sub
 
@@ -1204,7 +1198,7 @@ Module GroundModul
         Try
             If bis = 0 Then bis = fre.Length
             ' Puffer is module-wide and is replaced on every call.
-            ReDim Puffer(Convert.ToInt64(bis - von - 1))
+            ReDim Puffer(bis - von - 1)
             fre.Read(Puffer, von, bis - von - 1)
             ' The MemoryStream stays open, because a Bitmap built from a stream needs that stream
             ' for as long as the Bitmap lives.
@@ -1343,7 +1337,7 @@ Module GroundModul
         Dim unaus(length - 1) As Byte
         stream.Read(unaus, 0, length)
         aus = System.Text.Encoding.ASCII.GetString(unaus)
-        aus = aus.Trim(Char.Parse(" "), Char.Parse(Chr(&H0)))
+        aus = aus.Trim(" "c, Chr(&H0))
         Return aus
     End Function
 

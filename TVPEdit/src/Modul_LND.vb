@@ -344,7 +344,6 @@ Module Modul_LND
 
     Public Sub writeByteLND(ByVal Area As String, ByVal AreaNr As Integer, ByVal Adress As Integer, ByVal Value As Integer)
         Dim Buffer(1) As Byte
-        Dim sData As Single
         Dim Nr As Byte
 
         If connected = False Then Exit Sub
@@ -352,8 +351,8 @@ Module Modul_LND
 
         ' conv_in2by fills two bytes. Nr takes the first one and is discarded, and only Buffer(0),
         ' the second, is written.
-        sData = Value : Nr = 0
-        conv_in2by(sData, Nr, Buffer(0))
+        Nr = 0
+        conv_in2by(Value, Nr, Buffer(0))
 
         If Area = "DB" Then
             res2 = dc.writeBytes(libnodave.daveDB, AreaNr, Adress, 1, Buffer)
