@@ -300,7 +300,7 @@ Partial Public Class Form1
 
    Private Sub TextBox_Seiten_Breite_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox_Seiten_Breite.KeyPress
       If Panel_Window.Visible = True Then
-         If e.KeyChar = Convert.ToChar(13) Then
+         If e.KeyChar = ChrW(Keys.Enter) Then
             ' Width is written to both the panel on screen and the page model, so the two stay
             ' equal. The page model keeps it as a Long.
             Panel_Window.Width = CInt(TextBox_Seiten_Breite.Text)
@@ -312,7 +312,7 @@ Partial Public Class Form1
 
    Private Sub TextBox_Seiten_Hohe_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox_Seiten_Hohe.KeyPress
       If Panel_Window.Visible = True Then
-         If e.KeyChar = Convert.ToChar(13) Then
+         If e.KeyChar = ChrW(Keys.Enter) Then
             Panel_Window.Height = CInt(TextBox_Seiten_Hohe.Text)
             Pages.PageHeight = CLng(TextBox_Seiten_Hohe.Text)
          End If
@@ -453,13 +453,13 @@ Partial Public Class Form1
       ' Pages at that moment would echo the value into the model during the load.
       If Panel_Window.Visible = False Or IsOpening = 1 Then Exit Sub
       If CheckBox_BG_Stretch.Checked Then
-         ' The stored number matches the ImageLayout value: None is 0 and Stretch is 3.
-         ' Pages.BackgroundImageLayout can therefore be cast straight back when a page is loaded.
+         ' The stored number is the ImageLayout value, so Pages.BackgroundImageLayout can be cast
+         ' straight back when a page is loaded.
          Panel_Window.BackgroundImageLayout = ImageLayout.Stretch
-         Pages.BackgroundImageLayout = 3
+         Pages.BackgroundImageLayout = ImageLayout.Stretch
       ElseIf CheckBox_BG_Stretch.Checked = False Then
          Panel_Window.BackgroundImageLayout = ImageLayout.None
-         Pages.BackgroundImageLayout = 0
+         Pages.BackgroundImageLayout = ImageLayout.None
       End If
    End Sub
 
@@ -487,7 +487,7 @@ Partial Public Class Form1
       ' is then refilled from the control, so it always shows the value actually in force. If the
       ' page is hidden, that simply restores the old value. CInt rounds to even: "12.5" becomes
       ' 12.
-      If e.KeyChar = Convert.ToChar(13) Then
+      If e.KeyChar = ChrW(Keys.Enter) Then
          If Panel_Window.Visible = True Then
             CurrentControl.Left = CInt(TextBox_Obj_Left.Text)
          End If
@@ -504,7 +504,7 @@ Partial Public Class Form1
 
    Private Sub TextBox_Obj_Top_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox_Obj_Top.KeyPress
       If Gindex = -1 Then Exit Sub
-      If e.KeyChar = Convert.ToChar(13) Then
+      If e.KeyChar = ChrW(Keys.Enter) Then
          If Panel_Window.Visible = True Then
             CurrentControl.Top = CInt(TextBox_Obj_Top.Text)
          End If
@@ -519,7 +519,7 @@ Partial Public Class Form1
 
    Private Sub TextBox_Obj_Width_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox_Obj_Width.KeyPress
       If Gindex = -1 Then Exit Sub
-      If e.KeyChar = Convert.ToChar(13) Then
+      If e.KeyChar = ChrW(Keys.Enter) Then
          If Panel_Window.Visible = True Then
             CurrentControl.Width = CInt(TextBox_Obj_Width.Text)
          End If
@@ -534,7 +534,7 @@ Partial Public Class Form1
 
    Private Sub TextBox_Obj_Height_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox_Obj_Height.KeyPress
       If Gindex = -1 Then Exit Sub
-      If e.KeyChar = Convert.ToChar(13) Then
+      If e.KeyChar = ChrW(Keys.Enter) Then
          If Panel_Window.Visible = True Then
             CurrentControl.Height = CInt(TextBox_Obj_Height.Text)
          End If

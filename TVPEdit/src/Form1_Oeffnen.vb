@@ -458,12 +458,11 @@ Partial Public Class Form1
         ElseIf Pages.BackgroundSoundAttrib = 0 Then
             CheckBox_Page_SoundLoop.Checked = False
         End If
-        ' 3 and 0 are ImageLayout.Stretch and ImageLayout.None. Tile, Center and Zoom leave both
-        ' the panel layout and the checkbox unchanged.
-        If Pages.BackgroundImageLayout = CDbl("3") Then
+        ' Tile, Center and Zoom leave both the panel layout and the checkbox unchanged.
+        If Pages.BackgroundImageLayout = ImageLayout.Stretch Then
             Panel_Window.BackgroundImageLayout = ImageLayout.Stretch
             CheckBox_BG_Stretch.Checked = True
-        ElseIf Pages.BackgroundImageLayout = CDbl("0") Then
+        ElseIf Pages.BackgroundImageLayout = ImageLayout.None Then
             Panel_Window.BackgroundImageLayout = ImageLayout.None
             CheckBox_BG_Stretch.Checked = False
         End If

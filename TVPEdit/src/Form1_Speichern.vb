@@ -765,10 +765,10 @@ Partial Public Class Form1
                     End If
                     System.IO.File.Move("C:\$$tvp$$.tmp", ProjectSaveFile)
                     System.IO.File.Delete("C:\$$tvp$$.tmp")
-                    ' Chr(13) splits the message box text into two lines.
-                    MsgBox("Es ist ein Problem beim Speichern aufgetreten." & Chr(13) & "Sicherheitskopie wurde wiederhergestellt.", MsgBoxStyle.Information)
+                    ' vbCr splits the message box text into two lines.
+                    MsgBox("Es ist ein Problem beim Speichern aufgetreten." & vbCr & "Sicherheitskopie wurde wiederhergestellt.", MsgBoxStyle.Information)
                 Else
-                    MsgBox("Es ist ein Problem beim Speichern aufgetreten." & Chr(13) & "Sicherheitskopie konnte nicht wiederhergestellt werden.", MsgBoxStyle.Information)
+                    MsgBox("Es ist ein Problem beim Speichern aufgetreten." & vbCr & "Sicherheitskopie konnte nicht wiederhergestellt werden.", MsgBoxStyle.Information)
                 End If
 
             End If

@@ -94,8 +94,8 @@ Public Class Form_ColorSet
     Private Sub Button_Add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Add.Click
         ' An empty name is rejected before any lookup, so no entry is ever added without a name.
         If TextBox_Name_CS.Text = "" Then
-            MsgBox("Es wurde kein Name für dieses ColorSet vergeben." + Chr(13) + Chr(10) + _
-                    "Ohne Namen kann das ColorSet nicht gespeichert werden." + Chr(13) + Chr(10) + _
+            MsgBox("Es wurde kein Name für dieses ColorSet vergeben." + vbCrLf + _
+                    "Ohne Namen kann das ColorSet nicht gespeichert werden." + vbCrLf + _
                     "Bitte vergeben sie einen Namen.", MsgBoxStyle.Information, "Keinen Namen angegeben")
             Exit Sub
         End If
@@ -107,7 +107,7 @@ Public Class Form_ColorSet
         ' held by a deleted entry counts as taken.
         For t = 0 To keepindex - 1
             If TextBox_Name_CS.Text = ColorSets(t).Name Then
-                MsgBox("Der Name " + TextBox_Name_CS.Text + " ist bereits vorhanden." + Chr(13) + Chr(10) + _
+                MsgBox("Der Name " + TextBox_Name_CS.Text + " ist bereits vorhanden." + vbCrLf + _
                          "Um dieses ColorSet zu Ändern, bitte <Speichern> drücken.", MsgBoxStyle.Information, "Name bereits vorhanden")
                 Exit Sub
             End If
@@ -155,15 +155,15 @@ Public Class Form_ColorSet
         ' When the name field differs from the selected combo text, Save asks first and then
         ' stores under the typed name, so a set cannot be renamed through Save.
         If Not TextBox_Name_CS.Text = ComboBox_Auswahl_CS.Text Then
-            If MsgBox("Das Ausgewähle ColorSet und der Angegebene Name sind unterschiedlich." + Chr(13) + Chr(10) + _
+            If MsgBox("Das Ausgewähle ColorSet und der Angegebene Name sind unterschiedlich." + vbCrLf + _
                     "Soll trotzdem versucht werden auf den Angegebenen Namen zu speichern?", MsgBoxStyle.YesNo, "Namen sind Unterschiedlich") = MsgBoxResult.No Then _
             Exit Sub
         End If
         ' Checked after the match test: with both fields empty the first test passes and this one
         ' stops the save.
         If TextBox_Name_CS.Text = "" Then
-            MsgBox("Es wurde kein Name für dieses ColorSet vergeben." + Chr(13) + Chr(10) + _
-                    "Ohne Namen kann das ColorSet nicht gespeichert werden." + Chr(13) + Chr(10) + _
+            MsgBox("Es wurde kein Name für dieses ColorSet vergeben." + vbCrLf + _
+                    "Ohne Namen kann das ColorSet nicht gespeichert werden." + vbCrLf + _
                     "Bitte vergeben sie einen Namen.", MsgBoxStyle.Information, "Keinen Namen angegeben")
             Exit Sub
         End If
@@ -210,7 +210,7 @@ Public Class Form_ColorSet
             End If
         Next t
         ' Reached only when no entry carries the name; new sets must go through Add.
-        MsgBox("Der Name " + TextBox_Name_CS.Text + " ist nicht vorhanden." + Chr(13) + Chr(10) + _
+        MsgBox("Der Name " + TextBox_Name_CS.Text + " ist nicht vorhanden." + vbCrLf + _
                 "Um dieses ColorSet hinzu zu fügen, bitte <Hinzufügen> drücken.", MsgBoxStyle.Information, "Name nicht vorhanden")
     End Sub
     ''' <summary>
@@ -220,7 +220,7 @@ Public Class Form_ColorSet
     Private Sub Button_Delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Delete.Click
         ' Delete requires the name field to equal the selected combo text, as Save does.
         If Not TextBox_Name_CS.Text = ComboBox_Auswahl_CS.Text Then
-            MsgBox("Das Ausgewähle ColorSet und der Angegebene Name sind unterschiedlich." + Chr(13) + Chr(10) + _
+            MsgBox("Das Ausgewähle ColorSet und der Angegebene Name sind unterschiedlich." + vbCrLf + _
                     "Löschen des ColorSet nicht möglich.", MsgBoxStyle.YesNo, "Namen sind Unterschiedlich")
             Exit Sub
         End If
@@ -300,7 +300,7 @@ Public Class Form_ColorSet
                 End If
             Next t
             ' The list named a set that the array no longer holds under that name.
-            MsgBox("Der Name " + ComboBox_Auswahl_CS.Text + " ist nicht vorhanden." + Chr(13) + Chr(10) + _
+            MsgBox("Der Name " + ComboBox_Auswahl_CS.Text + " ist nicht vorhanden." + vbCrLf + _
                     "Bitte Beenden und Starten sie die ColorSet Verwaltung bitte nocheinmal.", MsgBoxStyle.Information, "Name nicht vorhanden")
         End If
     End Sub

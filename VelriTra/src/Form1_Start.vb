@@ -460,7 +460,7 @@ Partial Public Class Form1
         If OpenFileDialog1.FileName = "" Then
 
             Dim antwort As String
-            antwort = MsgBox("Es kann keine Visualisierung gestartet werden ohne eine 'tvl' Datei." & Chr(13) & "Wollen sie nochmals versuche eine andere 'tvl' Datei zu öffen?", MsgBoxStyle.YesNo)
+            antwort = MsgBox("Es kann keine Visualisierung gestartet werden ohne eine 'tvl' Datei." & vbCr & "Wollen sie nochmals versuche eine andere 'tvl' Datei zu öffen?", MsgBoxStyle.YesNo)
 
             ' No ends the program; Yes reopens the dialog and returns before the empty name
             ' reaches OpenRoutine.
@@ -501,8 +501,8 @@ Partial Public Class Form1
         Else
 
             Dim antwort As String
-            antwort = MsgBox("Die Visualisierung kann nicht gestartet werden." & Chr(13) & _
-            "Es sind nicht alle dafür erforderlichen Dateien vorhanden." & Chr(13) & _
+            antwort = MsgBox("Die Visualisierung kann nicht gestartet werden." & vbCr & _
+            "Es sind nicht alle dafür erforderlichen Dateien vorhanden." & vbCr & _
             "Wollen sie nochmals versuche eine andere 'tvl' Datei zu öffen?", MsgBoxStyle.YesNo)
 
             If antwort = vbNo Then
