@@ -1,5 +1,5 @@
 /*
- * The interop types that the other files of this library name but do not hold: coclass, event and
+ * Interop types that the other files of this library use: coclass, event and
  * sink interfaces, the parameter enums, and the Finalize half of the three event providers.
  * The _Event interfaces stay empty, as the coclasses implement them without declaring events.
  */

@@ -2,7 +2,7 @@ Imports System.IO
 Imports Microsoft.Win32
 Imports Xunit
 
-''' <summary>Issue 11: controllers, tag and alarm tables, pages, graphics, sounds, archives, file types, right-click panel.</summary>
+''' <summary>Controllers, tag and alarm tables, pages, graphics, sounds, archives, file types, right-click panel.</summary>
 Public Class InhaltTests
 
     <Fact> Public Sub Steuerung_Erstellen_Aendern_Abbrechen()

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Xunit
 
-''' <summary>Issue 10: start, new, open, save, settings, layout, about and exit.</summary>
+''' <summary>Start, new, open, save, settings, layout, about and exit.</summary>
 Public Class ProjektTests
 
     <Fact> Public Sub Start_OhneArgumentLeer_MitTvlGeoeffnet()

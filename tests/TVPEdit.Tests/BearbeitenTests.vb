@@ -1,14 +1,13 @@
 Imports TVPEdit
 Imports Xunit
 
-''' <summary>Issue 5: place, select, move, resize and edit page elements.</summary>
+''' <summary>Place, select, move, resize and edit page elements.</summary>
 Public Class BearbeitenTests
 
     Private P As String = Projekt()
 
     Private Function Neu() As Form1
-        Dim F = Starten(P & "Pages/Start.tvp")
-        Return F
+        Return Starten(P & "Pages/Start.tvp")
     End Function
 
     Private Function Speichern_und_Oeffnen(ByVal F As Form1) As Form1

@@ -2,7 +2,7 @@ Imports System.IO
 Imports TVPEdit
 Imports Xunit
 
-''' <summary>Issue 6: colour sets, pickers, sound preview, command editor and About.</summary>
+''' <summary>Colour sets, pickers, sound preview, command editor and About.</summary>
 Public Class DialogeTests
 
     Private P As String = Projekt()

@@ -2,7 +2,7 @@ Imports System.IO
 Imports TVPEdit
 Imports Xunit
 
-''' <summary>Issue 4: start, new, open, save and save as of pages.</summary>
+''' <summary>Start, new, open, save and save as of pages.</summary>
 Public Class SeitenTests
 
     <Fact>

@@ -2,7 +2,7 @@ Imports System.IO
 Imports VelriTra
 Imports Xunit
 
-''' <summary>Issue 9: Störmeldungen mit Form_Meldungen und die Rezeptverwaltung.</summary>
+''' <summary>Störmeldungen mit Form_Meldungen und die Rezeptverwaltung.</summary>
 Public Class AlarmRezeptTests
 
     <Fact>

@@ -2,7 +2,7 @@ Imports System.IO
 Imports VelriTra
 Imports Xunit
 
-''' <summary>Issue 7: Projekt öffnen, Seiten zeigen, Befehle der Elemente.</summary>
+''' <summary>Projekt öffnen, Seiten zeigen, Befehle der Elemente.</summary>
 Public Class SeitenTests
 
     Private Shared ReadOnly Start As String = Seite("255|200|220|255",
@@ -229,8 +229,7 @@ Public Class BefehlTests
     ''' <summary>Startet TVRT.exe als eigenen Prozess (End beendet den ganzen Prozess).</summary>
     Private Shared Function Runtime(ByVal Tvl As String) As Process
         Dim Exe = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TVRT.exe")
-        Dim p = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ """ & Tvl & """") With {.UseShellExecute = False})
-        Return p
+        Return Process.Start(New ProcessStartInfo("mono", """" & Exe & """ """ & Tvl & """") With {.UseShellExecute = False})
     End Function
 
     <Fact>

@@ -1,7 +1,7 @@
 Imports VelriTra
 Imports Xunit
 
-''' <summary>Issue 8: Verbindung, Live-Werte, Eingabe und "Variable Steuern" gegen die SPS auf 127.0.0.1.</summary>
+''' <summary>Verbindung, Live-Werte, Eingabe und "Variable Steuern" gegen die SPS auf 127.0.0.1.</summary>
 Public Class SpsTests
 
     Private Shared Sub Schreiben(ByVal Bereich As Integer, ByVal Adresse As Integer, ByVal ParamArray Bytes() As Byte)
