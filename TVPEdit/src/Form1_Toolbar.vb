@@ -219,13 +219,13 @@ Partial Public Class Form1
             ' code outside 1 to 5 pastes nothing.
             Select Case ObjectCopy(0)
                 Case 1
-                    ' The free slot is looked up before the add handler runs, and the copied
-                    ' values are written into that slot afterwards. The handler must fill this
+                    ' The free slot is looked up before PasteDrawType runs, and the copied
+                    ' values are written into that slot afterwards. PasteDrawType must fill this
                     ' same slot, or the values land on a different entry.
                     Index_Array = GroundModul.NextFreeIndex(TopLabel, 0)
                     Call PasteDrawType(1)
                     ' Size, text and styling are copied, but the location is not, so the pasted
-                    ' item stays where the add handler placed it.
+                    ' item stays where PasteDrawType placed it.
                     TopLabel(Index_Array).Width = TopLabel(ObjectCopy(1)).Width
                     TopLabel(Index_Array).Height = TopLabel(ObjectCopy(1)).Height
                     TopLabel(Index_Array).Text = TopLabel(ObjectCopy(1)).Text
