@@ -316,9 +316,9 @@ Partial Public Class Form1
     Private Sub SndTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SndTimer.Tick
         ' The position is shown rounded to a whole number.
         Label144.Text = CStr(CInt(AxMediaPlayer1.CurrentPosition))
-        ' Playback counts as finished only when the position equals the duration exactly. Only
-        ' then is the play button reset and the timer stopped.
-        If AxMediaPlayer1.CurrentPosition = AxMediaPlayer1.Duration Then
+        ' Playback counts as finished once the position has reached the duration. Only then is
+        ' the play button reset and the timer stopped.
+        If AxMediaPlayer1.CurrentPosition >= AxMediaPlayer1.Duration Then
             Button51.Tag = "stop"
             Button51.Text = "Abspielen"
             Label145.Text = ""
