@@ -196,7 +196,9 @@ Partial Public Class Form1
             xmldoc.Save(ProjectSaveFile)
 
             Cursor.Current = Cursors.Default
-        Catch
+        Catch ex As Exception
+            Cursor.Current = Cursors.Default
+            MsgBox("Die Seite kann nicht erstellt werden." & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Die Seite kann nicht erstellt werden.")
         End Try
 
     End Sub

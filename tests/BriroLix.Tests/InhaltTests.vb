@@ -185,6 +185,10 @@ Public Class InhaltTests
             f.TextBox10.Text = "Seite1"
             Assert.Single(MitDialogen(Sub() f.Button21.PerformClick()))
             Assert.Equal("<BriroLix_Pagefile/>", File.ReadAllText(Path.Combine(ordner, "Pages", "Seite1.tvp")))
+            ' A name that cannot be written is reported, not dropped.
+            f.Button20.PerformClick()
+            f.TextBox10.Text = "Neu/Seite"
+            Assert.Single(MitDialogen(Sub() f.Button21.PerformClick()))
             Beende(f)
         Finally
             Directory.Delete(ordner, True)
