@@ -10,6 +10,9 @@ Partial Public Class Form1
         'Formular Bereinigen
         Panel_Window.BackgroundImage = Nothing
         'Alle Steuerelemente entfernen
+        For i As Integer = Panel_Window.Controls.Count - 1 To 0 Step -1
+            Panel_Window.Controls(i).Dispose()
+        Next
         Panel_Window.Controls.Clear()
         'Leere Platzhalter setzen
         TopLabel = Nothing
