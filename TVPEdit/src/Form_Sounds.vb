@@ -11,16 +11,14 @@ Public Class Form_Sounds
   
 	Private Sub Form_Sounds_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Me.Visible = True Then
-            ' When the sound folder is missing, Clear is never reached and the previous list
-            ' stays.
+            ' The list is cleared first, so a missing sound folder leaves it empty.
+            TreeView_Sounds.Nodes.Clear()
             If Directory.Exists(ProjectDirectory & SubDirectory.Sounds) = True Then
                 Dim Dateien As String() = System.IO.Directory.GetFiles(ProjectDirectory & SubDirectory.Sounds)
 
                 Dim dateiinfo As SHFILEINFO = New SHFILEINFO
                 Dim teile As String()
                 Dim datei As String
-
-                TreeView_Sounds.Nodes.Clear()
 
                 dateiinfo.szDisplayName = New String(Chr(0), 260)
                 dateiinfo.szTypeName = New String(Chr(0), 80)
@@ -89,7 +87,7 @@ Public Class Form_Sounds
 	End Sub
 
     Private Sub Button_Play_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Play.Click
-		If File.Exists(GroundModul.ProjectDirectory & GroundModul.SubDirectory.Sounds & TreeView_Sounds.SelectedNode.Text) = True Then
+		If TreeView_Sounds.SelectedNode IsNot Nothing AndAlso File.Exists(GroundModul.ProjectDirectory & GroundModul.SubDirectory.Sounds & TreeView_Sounds.SelectedNode.Text) = True Then
 			If SndStatus = 0 Or SndStatus = 1 Then
 				' Labels are cleared before sndplay and filled from SndTag only after it.
 				DelFileInfo()

@@ -124,6 +124,11 @@ Public Class DialogeTests
         S.Button_Ok.PerformClick()
         Assert.Equal(0, GroundModul.SndStatus)
         Assert.Equal("kurz.wav", F.TextBox_Page_Sound.Text)
+
+        'wieder geöffnet ist nichts gewählt, Abspielen bleibt ohne Wirkung
+        F.Button_Call_Sounds_01.PerformClick()
+        S.Button_Play.PerformClick()
+        Assert.Equal(0, GroundModul.SndStatus)
     End Sub
 
     <Fact>
