@@ -105,11 +105,13 @@ ErrorDeleteValue:
         ' A missing key or entry makes this line raise, so the caller gets an empty string, the
         ' same as a stored empty value.
         sData = r.GetValue(sEntry).ToString
+        r.Close()
 
         ReadValue = sData
         Exit Function
 
 ErrorReadValue:
+        If r IsNot Nothing Then r.Close()
         ReadValue = ""
     End Function
 
@@ -124,11 +126,13 @@ ErrorReadValue:
 
         r = hReg.OpenSubKey(sKey, True)
         sData = r.GetValue(sEntry).ToString
+        r.Close()
 
         IsValue = True
         Exit Function
 
 ErrorIsValue:
+        If r IsNot Nothing Then r.Close()
         IsValue = False
     End Function
 End Module
