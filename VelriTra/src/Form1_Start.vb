@@ -454,7 +454,7 @@ Partial Public Class Form1
     Private Sub Open_BriroLix()
 
         OpenFileDialog1.Filter = "BriroLixLauncher (*.tvl)|*.tvl"
-        OpenFileDialog1.InitialDirectory = Application.ExecutablePath
+        OpenFileDialog1.InitialDirectory = Application.StartupPath
         OpenFileDialog1.ShowDialog()
 
         If OpenFileDialog1.FileName = "" Then
