@@ -199,7 +199,7 @@ Partial Public Class Form1
                     Pages.PageWidth = XMLZeile_Array(1)
 
                 ElseIf XMLZeile_Array(0) = "PageHeight" And XMLZeile_Array.Length = 2 Then
-                    Pages.PageWidth = XMLZeile_Array(1)
+                    Pages.PageHeight = XMLZeile_Array(1)
                 End If
 
             ElseIf switch = 2 Then
