@@ -126,14 +126,13 @@ Partial Public Class Form1
 
                     ElseIf VarIO.Obj_Pos = ObjectPosition.Backcolor Then 'Backcolor
 
-                        ' CByte rounds fractions to the nearest even value and throws
-                        ' OverflowException outside 0..255, so label and button colour tags must
-                        ' stay in that range.
-                        TopLabel(VarIO.Obj_ID).BackColor = ColorSet_Auswertung(CByte(HelpValue), ExtLabel(VarIO.Obj_ID).Backcolor_CS, ExtLabel(VarIO.Obj_ID).DefaultBackcolor)
+                        ' The value is passed as Double, so label and button colour tags may
+                        ' also lie outside 0..255.
+                        TopLabel(VarIO.Obj_ID).BackColor = ColorSet_Auswertung(HelpValue, ExtLabel(VarIO.Obj_ID).Backcolor_CS, ExtLabel(VarIO.Obj_ID).DefaultBackcolor)
 
                     ElseIf VarIO.Obj_Pos = ObjectPosition.Forecolor Then 'Forecolor
 
-                        TopLabel(VarIO.Obj_ID).ForeColor = ColorSet_Auswertung(CByte(HelpValue), ExtLabel(VarIO.Obj_ID).Forecolor_CS, ExtLabel(VarIO.Obj_ID).DefaultForecolor)
+                        TopLabel(VarIO.Obj_ID).ForeColor = ColorSet_Auswertung(HelpValue, ExtLabel(VarIO.Obj_ID).Forecolor_CS, ExtLabel(VarIO.Obj_ID).DefaultForecolor)
 
                     End If
 
@@ -164,7 +163,7 @@ Partial Public Class Form1
                     ElseIf VarIO.Obj_Pos = ObjectPosition.Backcolor Then 'Backcolor
 
                         ' Input fields pass the value as Double without CByte, so colour borders
-                        ' above 255 or below 0 work only here.
+                        ' above 255 or below 0 work here.
                         TopTextEA(VarIO.Obj_ID).BackColor = ColorSet_Auswertung(HelpValue, ExtTextEA(VarIO.Obj_ID).Backcolor_CS, ExtTextEA(VarIO.Obj_ID).DefaultBackcolor)
 
                     ElseIf VarIO.Obj_Pos = ObjectPosition.Forecolor Then 'Forecolor
@@ -209,11 +208,11 @@ Partial Public Class Form1
 
                     ElseIf VarIO.Obj_Pos = ObjectPosition.Backcolor Then 'Backcolor
 
-                        TopButton(VarIO.Obj_ID).BackColor = ColorSet_Auswertung(CByte(HelpValue), ExtButton(VarIO.Obj_ID).Backcolor_CS, ExtButton(VarIO.Obj_ID).DefaultBackcolor)
+                        TopButton(VarIO.Obj_ID).BackColor = ColorSet_Auswertung(HelpValue, ExtButton(VarIO.Obj_ID).Backcolor_CS, ExtButton(VarIO.Obj_ID).DefaultBackcolor)
 
                     ElseIf VarIO.Obj_Pos = ObjectPosition.Forecolor Then 'Forecolor
 
-                        TopButton(VarIO.Obj_ID).ForeColor = ColorSet_Auswertung(CByte(HelpValue), ExtButton(VarIO.Obj_ID).Forecolor_CS, ExtButton(VarIO.Obj_ID).DefaultForecolor)
+                        TopButton(VarIO.Obj_ID).ForeColor = ColorSet_Auswertung(HelpValue, ExtButton(VarIO.Obj_ID).Forecolor_CS, ExtButton(VarIO.Obj_ID).DefaultForecolor)
 
                     End If
 

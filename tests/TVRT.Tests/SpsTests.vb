@@ -55,9 +55,10 @@ Public Class SpsTests
         Elemente.Add(Element("IOField", 200, 10, "Aus", "Visible_Var", Tags & "Wert", "Visible", "2", "Visible_From", "100", "Visible_To", "255"))
         Elemente.Add(Element("Button", 200, 50, "Ein", "Visible_Var", Tags & "Wert", "Visible", "1", "Visible_From", "100", "Visible_To", "255"))
         Elemente.Add(Element("TextField", 200, 90, "Farbe", "Backcolor_Var", Tags & "Merker", "Backcolor_CS", "CS1"))
+        Elemente.Add(Element("Button", 200, 130, "Minus", "Backcolor_Var", Tags & "Zahl", "Backcolor_CS", "CS1"))
         Dim f = Starten(Anlegen("start.tvp", Seite("255|1|2|3", Elemente.ToArray())))
         Try
-            Dim Obj = (From t In Felder.Concat({"Aus", "Ein", "Farbe"}) Select Objekt(f, t)).ToArray()
+            Dim Obj = (From t In Felder.Concat({"Aus", "Ein", "Farbe", "Minus"}) Select Objekt(f, t)).ToArray()
             Obj(10).Visible = False
             Schreiben(libnodave.daveDB, 0, &H2, 200, &HFB, &H2E, &HFF, &HFE, &HEE, &H90, &HFD, &HE8, &HEE, &H6B, &H28, 0,
                       &H24, &H12, &H31, &H23, &H59, &H58, 0, 0, 65, 66, 67, 0, 8, 3, 120, 121, 122)
@@ -69,6 +70,8 @@ Public Class SpsTests
             Assert.False(Obj(9).Visible)
             Assert.True(Obj(10).Visible)
             Assert.Equal(Color.FromArgb(255, 30, 0, 0), Obj(11).BackColor)
+            ' -1234 lies below 0..255 and still finds its colour.
+            Assert.Equal(Color.FromArgb(255, 20, 0, 0), Obj(12).BackColor)
         Finally
             Schliessen(f)
         End Try
