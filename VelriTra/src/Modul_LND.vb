@@ -26,95 +26,100 @@ Module Modul_LND
         ' one is still working returns at once. It does nothing for that call.
         If Baricade = True Then Exit Sub
         Baricade = True
+        Try
 
-        ' Ethernet types 5 to 8 must answer a ping within 1000 ms before a socket is opened.
-        ' Otherwise stopLND clears the station and the guard.
-        If ConnectType >= 5 And ConnectType <= 8 Then
-            If My.Computer.Network.Ping(Peer, 1000) = False Then
-                stopLND(Station)
-                Exit Sub
-            End If
-        End If
-
-        ' LND_Level records how far the connect got, as step.ConnectType.Station plus a result
-        ' where one exists. For type 5 on station 2 it starts as "1.5.2".
-        LND_Level = "1." & ConnectType & "." & Station
-        If ConnectType = 1 Then
-            ' The first character of Parity is passed to setPort as its character code, so Parity
-            ' must not be empty.
-            fds(Station).rfd = setPort(Port, Baud, Asc(Left(Parity, 1)))
-        ElseIf ConnectType = 2 Then
-            fds(Station).rfd = setPort(Port, Baud, Asc(Left(Parity, 1)))
-        ElseIf ConnectType = 3 Then
-            fds(Station).rfd = setPort(Port, Baud, Asc(Left(Parity, 1)))
-        ElseIf ConnectType = 4 Then
-            fds(Station).rfd = setPort(Port, Baud, Asc(Left(Parity, 1)))
-        ElseIf ConnectType = 5 Then
-            ' Types 5 and 6 use port 102. The IBH types 7 and 8 use port 1099.
-            fds(Station).rfd = openSocket(102, Peer)
-        ElseIf ConnectType = 6 Then
-            fds(Station).rfd = openSocket(102, Peer)
-        ElseIf ConnectType = 7 Then
-            fds(Station).rfd = openSocket(1099, Peer)
-        ElseIf ConnectType = 8 Then
-            fds(Station).rfd = openSocket(1099, Peer)
-        End If
-        LND_Level = "2." & ConnectType & "." & Station
-        ' One handle serves both reading and writing.
-        fds(Station).wfd = fds(Station).rfd
-        LND_Level = "3." & ConnectType & "." & Station & "." & fds(Station).rfd
-        ' A handle of zero or less means the port or socket did not open.
-        If fds(Station).rfd > 0 Then
-            If ConnectType = 1 Then
-                di(Station) = New daveInterface(fds(Station), "IF1", 0, daveProtoMPI, daveSpeed187k)
-            ElseIf ConnectType = 2 Then
-                di(Station) = New daveInterface(fds(Station), "IF1", 0, daveProtoMPI2, daveSpeed187k)
-            ElseIf ConnectType = 3 Then
-                di(Station) = New daveInterface(fds(Station), "IF1", 0, daveProtoMPI3, daveSpeed187k)
-            ElseIf ConnectType = 4 Then
-                di(Station) = New daveInterface(fds(Station), "IF1", 0, daveProtoPPI, daveSpeed187k)
-            ElseIf ConnectType = 5 Then
-                di(Station) = New daveInterface(fds(Station), "IF1", 0, daveProtoISOTCP, daveSpeed187k)
-            ElseIf ConnectType = 6 Then
-                di(Station) = New daveInterface(fds(Station), "IF1", 0, daveProtoISOTCP243, daveSpeed187k)
-            ElseIf ConnectType = 7 Then
-                di(Station) = New daveInterface(fds(Station), "IF1", 0, daveProtoMPI_IBH, daveSpeed187k)
-            ElseIf ConnectType = 8 Then
-                di(Station) = New daveInterface(fds(Station), "IF1", 0, daveProtoPPI_IBH, daveSpeed187k)
-            End If
-            LND_Level = "4." & ConnectType & "." & Station
-            di(Station).setTimeout(1000)
-            LND_Level = "5." & ConnectType & "." & Station
-            res(Station) = di(Station).initAdapter
-            LND_Level = "6." & ConnectType & "." & Station & "." & res(Station)
-            ' initAdapter and connectPLC both report success as 0. Any other value is passed to
-            ' daveStrerror for the error text.
-            If res(Station) = 0 Then
-                dc(Station) = New daveConnection(di(Station), plcMPI, Rack, Slot)
-                LND_Level = "7." & ConnectType & "." & Station
-                res(Station) = dc(Station).connectPLC()
-                LND_Level = "8." & ConnectType & "." & Station & "." & res(Station)
-                If res(Station) = 0 Then
-                    PLC(Station).Status.Connected = True
-                    Baricade = False
-                    LND_Info = "ConnectInfo_OK: "
-                    Exit Sub
-                Else
-                    ' Connected is still False at this point, so SPS_Error_CC takes no teardown or
-                    ' reconnect action here. The stopLND below does the cleanup.
-                    SPS_Error_CC(Station, daveStrerror(res(Station)), "Connecting-1")
+            ' Ethernet types 5 to 8 must answer a ping within 1000 ms before a socket is opened.
+            ' Otherwise stopLND clears the station and the guard.
+            If ConnectType >= 5 And ConnectType <= 8 Then
+                If My.Computer.Network.Ping(Peer, 1000) = False Then
                     stopLND(Station)
-                    LND_Info = "ConnectInfo_3: "
+                    Exit Sub
+                End If
+            End If
+
+            ' LND_Level records how far the connect got, as step.ConnectType.Station plus a result
+            ' where one exists. For type 5 on station 2 it starts as "1.5.2".
+            LND_Level = "1." & ConnectType & "." & Station
+            If ConnectType = 1 Then
+                ' The first character of Parity is passed to setPort as its character code, so Parity
+                ' must not be empty.
+                fds(Station).rfd = setPort(Port, Baud, Asc(Left(Parity, 1)))
+            ElseIf ConnectType = 2 Then
+                fds(Station).rfd = setPort(Port, Baud, Asc(Left(Parity, 1)))
+            ElseIf ConnectType = 3 Then
+                fds(Station).rfd = setPort(Port, Baud, Asc(Left(Parity, 1)))
+            ElseIf ConnectType = 4 Then
+                fds(Station).rfd = setPort(Port, Baud, Asc(Left(Parity, 1)))
+            ElseIf ConnectType = 5 Then
+                ' Types 5 and 6 use port 102. The IBH types 7 and 8 use port 1099.
+                fds(Station).rfd = openSocket(102, Peer)
+            ElseIf ConnectType = 6 Then
+                fds(Station).rfd = openSocket(102, Peer)
+            ElseIf ConnectType = 7 Then
+                fds(Station).rfd = openSocket(1099, Peer)
+            ElseIf ConnectType = 8 Then
+                fds(Station).rfd = openSocket(1099, Peer)
+            End If
+            LND_Level = "2." & ConnectType & "." & Station
+            ' One handle serves both reading and writing.
+            fds(Station).wfd = fds(Station).rfd
+            LND_Level = "3." & ConnectType & "." & Station & "." & fds(Station).rfd
+            ' A handle of zero or less means the port or socket did not open.
+            If fds(Station).rfd > 0 Then
+                If ConnectType = 1 Then
+                    di(Station) = New daveInterface(fds(Station), "IF1", 0, daveProtoMPI, daveSpeed187k)
+                ElseIf ConnectType = 2 Then
+                    di(Station) = New daveInterface(fds(Station), "IF1", 0, daveProtoMPI2, daveSpeed187k)
+                ElseIf ConnectType = 3 Then
+                    di(Station) = New daveInterface(fds(Station), "IF1", 0, daveProtoMPI3, daveSpeed187k)
+                ElseIf ConnectType = 4 Then
+                    di(Station) = New daveInterface(fds(Station), "IF1", 0, daveProtoPPI, daveSpeed187k)
+                ElseIf ConnectType = 5 Then
+                    di(Station) = New daveInterface(fds(Station), "IF1", 0, daveProtoISOTCP, daveSpeed187k)
+                ElseIf ConnectType = 6 Then
+                    di(Station) = New daveInterface(fds(Station), "IF1", 0, daveProtoISOTCP243, daveSpeed187k)
+                ElseIf ConnectType = 7 Then
+                    di(Station) = New daveInterface(fds(Station), "IF1", 0, daveProtoMPI_IBH, daveSpeed187k)
+                ElseIf ConnectType = 8 Then
+                    di(Station) = New daveInterface(fds(Station), "IF1", 0, daveProtoPPI_IBH, daveSpeed187k)
+                End If
+                LND_Level = "4." & ConnectType & "." & Station
+                di(Station).setTimeout(1000)
+                LND_Level = "5." & ConnectType & "." & Station
+                res(Station) = di(Station).initAdapter
+                LND_Level = "6." & ConnectType & "." & Station & "." & res(Station)
+                ' initAdapter and connectPLC both report success as 0. Any other value is passed to
+                ' daveStrerror for the error text.
+                If res(Station) = 0 Then
+                    dc(Station) = New daveConnection(di(Station), plcMPI, Rack, Slot)
+                    LND_Level = "7." & ConnectType & "." & Station
+                    res(Station) = dc(Station).connectPLC()
+                    LND_Level = "8." & ConnectType & "." & Station & "." & res(Station)
+                    If res(Station) = 0 Then
+                        PLC(Station).Status.Connected = True
+                        Baricade = False
+                        LND_Info = "ConnectInfo_OK: "
+                        Exit Sub
+                    Else
+                        ' Connected is still False at this point, so SPS_Error_CC takes no teardown or
+                        ' reconnect action here. The stopLND below does the cleanup.
+                        SPS_Error_CC(Station, daveStrerror(res(Station)), "Connecting-1")
+                        stopLND(Station)
+                        LND_Info = "ConnectInfo_3: "
+                    End If
+                Else
+                    SPS_Error_CC(Station, daveStrerror(res(Station)), "Connecting-2")
+                    stopLND(Station)
+                    LND_Info = "ConnectInfo_2: "
                 End If
             Else
-                SPS_Error_CC(Station, daveStrerror(res(Station)), "Connecting-2")
                 stopLND(Station)
-                LND_Info = "ConnectInfo_2: "
+                LND_Info = "ConnectInfo_1: "
             End If
-        Else
+        Catch
             stopLND(Station)
-            LND_Info = "ConnectInfo_1: "
-        End If
+            Throw
+        End Try
     End Sub
 
     Public Sub stopLND(ByVal Station As Byte)
@@ -125,8 +130,8 @@ Module Modul_LND
         PLC(Station).Status.Connected = False
         Baricade = False
         Try
-            dc(Station).disconnectPLC()
-            di(Station).disconnectAdapter()
+            If dc(Station) IsNot Nothing Then dc(Station).disconnectPLC()
+            If di(Station) IsNot Nothing Then di(Station).disconnectAdapter()
             closePort(fds(Station).rfd)
         Catch
         End Try
@@ -381,12 +386,14 @@ Module Modul_LND
         If Area = "M" Then res2(Station) = dc(Station).readBytes(daveFlags, 0, Adress, 2, StringLaenge)
         If Area = "E" Then res2(Station) = dc(Station).readBytes(daveInputs, 0, Adress, 2, StringLaenge)
         If Area = "A" Then res2(Station) = dc(Station).readBytes(daveOutputs, 0, Adress, 2, StringLaenge)
-        ReDim DatenW(StringLaenge(1))
+        If res2(Station) = 0 Then
+            ReDim DatenW(StringLaenge(1))
 
-        If Area = "DB" Then res2(Station) = dc(Station).readBytes(daveDB, AreaNr, Adress + 2, StringLaenge(1), DatenW)
-        If Area = "M" Then res2(Station) = dc(Station).readBytes(daveFlags, 0, Adress + 2, StringLaenge(1), DatenW)
-        If Area = "E" Then res2(Station) = dc(Station).readBytes(daveInputs, 0, Adress + 2, StringLaenge(1), DatenW)
-        If Area = "A" Then res2(Station) = dc(Station).readBytes(daveOutputs, 0, Adress + 2, StringLaenge(1), DatenW)
+            If Area = "DB" Then res2(Station) = dc(Station).readBytes(daveDB, AreaNr, Adress + 2, StringLaenge(1), DatenW)
+            If Area = "M" Then res2(Station) = dc(Station).readBytes(daveFlags, 0, Adress + 2, StringLaenge(1), DatenW)
+            If Area = "E" Then res2(Station) = dc(Station).readBytes(daveInputs, 0, Adress + 2, StringLaenge(1), DatenW)
+            If Area = "A" Then res2(Station) = dc(Station).readBytes(daveOutputs, 0, Adress + 2, StringLaenge(1), DatenW)
+        End If
 
         If res2(Station) <> 0 Then
             ' Failures go to SPS_Error_CC here. On a response timeout that closes the station's
@@ -487,7 +494,7 @@ Module Modul_LND
         If Area = "M" Then res2(Station) = dc(Station).writeBytes(daveFlags, 0, Adress, 4, String1)
         If Area = "E" Then res2(Station) = dc(Station).writeBytes(daveInputs, 0, Adress, 4, String1)
         If Area = "A" Then res2(Station) = dc(Station).writeBytes(daveOutputs, 0, Adress, 4, String1)
-        Return True
+        Return res2(Station) = 0
     End Function
 
 
