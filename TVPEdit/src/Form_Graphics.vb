@@ -7,6 +7,9 @@ Public Class Form_Graphics
         ' VisibleChanged also fires on hiding; the list is rebuilt only on each show, so files
         ' added meanwhile appear next time.
         If Me.Visible = True Then
+            ' Cleared first, otherwise every reopen would add the same files again, and a
+            ' missing graphics folder leaves it empty.
+            TreeView_Graphics.Nodes.Clear()
             If System.IO.Directory.Exists(ProjectDirectory & SubDirectory.Graphics) = True Then
                 'verzeichnis einlesen und in treeview einpflegen
 
@@ -14,9 +17,6 @@ Public Class Form_Graphics
                 Dim teil() As String
 
                 Dim SHFI As New SHFILEINFO
-
-                ' Cleared first, otherwise every reopen would add the same files again.
-                TreeView_Graphics.Nodes.Clear()
 
                 SHFI.szDisplayName = New String(Chr(0), 260)
                 SHFI.szTypeName = New String(Chr(0), 80)
