@@ -13,7 +13,7 @@ Partial Public Class Form1
         Label_Sound_Time.Text = CInt(AxMediaPlayer1.CurrentPosition) & " / " & CInt(AxMediaPlayer1.Duration)
         ' Once playback reaches the end, the player returns to the same state as a manual stop, so
         ' the next click plays again.
-        If AxMediaPlayer1.CurrentPosition = AxMediaPlayer1.Duration Then
+        If AxMediaPlayer1.CurrentPosition >= AxMediaPlayer1.Duration Then
             sndstop()
             Label_Sound_Time.Visible = False
             Button_Sound_Play.Tag = 0

@@ -296,7 +296,7 @@ Partial Public Class Form1
 
         ' Each player is checked on its own, as an idle player also stands at its end (0 = 0).
         ' Player n uses Loopstatus(n-1) and SndStatus(n-1).
-        If AxMediaPlayer1.CurrentPosition = AxMediaPlayer1.Duration Then
+        If AxMediaPlayer1.CurrentPosition >= AxMediaPlayer1.Duration Then
             If Loopstatus(0) = False Then
                 SndStatus(0) = 0
             ElseIf Loopstatus(0) = True Then
@@ -306,7 +306,7 @@ Partial Public Class Form1
             End If
 
         End If
-        If AxMediaPlayer2.CurrentPosition = AxMediaPlayer2.Duration Then
+        If AxMediaPlayer2.CurrentPosition >= AxMediaPlayer2.Duration Then
             If Loopstatus(1) = False Then
                 SndStatus(1) = 0
             ElseIf Loopstatus(1) = True Then
@@ -315,7 +315,7 @@ Partial Public Class Form1
             End If
 
         End If
-        If AxMediaPlayer3.CurrentPosition = AxMediaPlayer3.Duration Then
+        If AxMediaPlayer3.CurrentPosition >= AxMediaPlayer3.Duration Then
             If Loopstatus(2) = False Then
                 SndStatus(2) = 0
             ElseIf Loopstatus(2) = True Then
@@ -324,7 +324,7 @@ Partial Public Class Form1
             End If
 
         End If
-        If AxMediaPlayer4.CurrentPosition = AxMediaPlayer4.Duration Then
+        If AxMediaPlayer4.CurrentPosition >= AxMediaPlayer4.Duration Then
             If Loopstatus(3) = False Then
                 SndStatus(3) = 0
             ElseIf Loopstatus(3) = True Then
@@ -333,7 +333,7 @@ Partial Public Class Form1
             End If
 
         End If
-        If AxMediaPlayer5.CurrentPosition = AxMediaPlayer5.Duration Then
+        If AxMediaPlayer5.CurrentPosition >= AxMediaPlayer5.Duration Then
             If Loopstatus(4) = False Then
                 SndStatus(4) = 0
             ElseIf Loopstatus(4) = True Then
@@ -342,7 +342,7 @@ Partial Public Class Form1
             End If
 
         End If
-        If AxMediaPlayer6.CurrentPosition = AxMediaPlayer6.Duration Then
+        If AxMediaPlayer6.CurrentPosition >= AxMediaPlayer6.Duration Then
             If Loopstatus(5) = False Then
                 SndStatus(5) = 0
             ElseIf Loopstatus(5) = True Then
@@ -351,7 +351,7 @@ Partial Public Class Form1
             End If
 
         End If
-        If AxMediaPlayer7.CurrentPosition = AxMediaPlayer7.Duration Then
+        If AxMediaPlayer7.CurrentPosition >= AxMediaPlayer7.Duration Then
             If Loopstatus(6) = False Then
                 SndStatus(6) = 0
             ElseIf Loopstatus(6) = True Then
@@ -360,7 +360,7 @@ Partial Public Class Form1
             End If
 
         End If
-        If AxMediaPlayer8.CurrentPosition = AxMediaPlayer8.Duration Then
+        If AxMediaPlayer8.CurrentPosition >= AxMediaPlayer8.Duration Then
             If Loopstatus(7) = False Then
                 SndStatus(7) = 0
             ElseIf Loopstatus(7) = True Then
