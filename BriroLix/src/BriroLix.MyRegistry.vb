@@ -77,6 +77,9 @@ Module MyRegistry
             ' A missing key or entry also returns "", so it cannot be told apart from an empty
             ' stored value.
             Return ("")
+        Finally
+            ' Tidy up.
+            If rkSubKey IsNot Nothing Then rkSubKey.Close()
         End Try
     End Function
 
@@ -93,6 +96,9 @@ Module MyRegistry
             Return True
         Catch
             Return False
+        Finally
+            ' Tidy up.
+            If rkSubKey IsNot Nothing Then rkSubKey.Close()
         End Try
     End Function
 End Module
