@@ -219,7 +219,7 @@ Partial Public Class Form1
             End If
 
             OpenFileDialog1.Filter = "BriroLixLauncher (*.tvl)|*.tvl"
-            OpenFileDialog1.InitialDirectory = Application.ExecutablePath
+            OpenFileDialog1.InitialDirectory = Application.StartupPath
             If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             If IsOpenOrNew = True Then Clear_All()
             ProjectFile = OpenFileDialog1.FileName

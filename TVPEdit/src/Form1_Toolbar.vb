@@ -156,7 +156,7 @@ Partial Public Class Form1
         End If
 
         OpenFileDialog1.Filter = "BriroLixPagefile (*.tvp)|*.tvp"
-        OpenFileDialog1.InitialDirectory = Application.ExecutablePath
+        OpenFileDialog1.InitialDirectory = Application.StartupPath
         ' Cancel or an empty name means no file was chosen.
         If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         If OpenFileDialog1.FileName = "" Then Exit Sub
