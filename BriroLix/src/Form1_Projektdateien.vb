@@ -316,10 +316,13 @@ Partial Public Class Form1
                 If Treffer.Length = 2 Then
                     ComboBox1.Text = Treffer(1)
                     ' The resolution text has the form "Width x Height" with a space on each side of
-                    ' the x. For example, "800 x 600" sets BalRes to 800 by 600.
+                    ' the x. For example, "800 x 600" sets BalRes to 800 by 600. A text without
+                    ' " x " leaves BalRes as it is.
                     Auflösung = Split(Treffer(1), " x ")
-                    BalRes.Width = Auflösung(0)
-                    BalRes.Height = Auflösung(1)
+                    If Auflösung.Length = 2 Then
+                        BalRes.Width = Auflösung(0)
+                        BalRes.Height = Auflösung(1)
+                    End If
                 End If
 
             ElseIf Treffer(0) = "Fullscreen" Then

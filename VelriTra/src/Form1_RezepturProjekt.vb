@@ -441,13 +441,16 @@ Partial Public Class Form1
             ElseIf ValuesInner(0) = "Resolution" Then
                 If ValuesInner.Length = 2 Then
                     ProjFileInfo.Resolution = ValuesInner(1)
+                    ' This expects "width x height" with spaces around the x, for example "1024 x
+                    ' 768". Both parts are converted implicitly, and a non-numeric part throws. An
+                    ' empty value or one without " x " keeps the size BalRes has.
+                    Resolution = Split(ValuesInner(1), " x ")
+                    If Resolution.Length = 2 Then
+                        BalRes.Width = Resolution(0)
+                        BalRes.Height = Resolution(1)
+                    End If
+                    Panel_Window.AutoScrollMinSize = BalRes
                 End If
-                ' This expects "width x height" with spaces around the x, for example "1024 x
-                ' 768". Both parts are converted implicitly, and a non-numeric part throws.
-                Resolution = Split(ValuesInner(1), " x ")
-                BalRes.Width = Resolution(0)
-                BalRes.Height = Resolution(1)
-                Panel_Window.AutoScrollMinSize = BalRes
 
             ElseIf ValuesInner(0) = "Fullscreen" Then
                 If ValuesInner.Length = 2 Then

@@ -102,6 +102,11 @@ Public Class ProjektTests
             Assert.Equal(New Size(800, 600), f.Size)
             Beende(f)
 
+            ' a resolution typed without the spaces: the fields after it are still read
+            f = Starte("""" & BeispielProjekt(ordner, aufloesung:="1024x768") & """")
+            Assert.True(f.CheckBox8.Checked)
+            Beende(f)
+
             ' GS_LoadRoutine reads six KeyLock fields by position; a shorter list stops the opening.
             f = Starte()
             f.OpenFileDialog1.FileName = BeispielProjekt(ordner, keyLock:="1;1")

@@ -37,6 +37,15 @@ Public Class SeitenTests
         Finally
             Schliessen(f)
         End Try
+        ' ohne Auflösung in der .tvl: die Startseite in der Grundgröße
+        File.WriteAllText(Tvl, File.ReadAllText(Tvl).Replace("640 x 480", ""))
+        f = Starten(Tvl)
+        Try
+            Assert.True(f.Panel_Window.Visible)
+            Assert.Equal(New Size(800, 600), f.Size)
+        Finally
+            Schliessen(f)
+        End Try
     End Sub
 
     <Fact>
