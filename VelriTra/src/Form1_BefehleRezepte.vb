@@ -399,7 +399,7 @@ Partial Public Class Form1
             For n = 1 To anzrezepte
 
                 FileGet(1, RezName, 7 + (n * 3), False) 'Rezeptname
-                If RezName = RezCombo.Text Then
+                If Replace(RezCombo.Text, " *", "") = RezName Then
                     'Rezept ist vorhanden
                     rezistvorhanden = True
 

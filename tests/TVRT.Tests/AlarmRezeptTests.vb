@@ -119,6 +119,12 @@ Public Class AlarmRezeptTests
         Try
             Assert.Equal({"A", "B *"}, f.RezCombo.Items.Cast(Of String).ToArray())
             Assert.Single(Nochmal)
+            ' das übernommene Rezept aus der Liste speichern: kein zweiter Eintrag
+            f.RezCombo.Text = "B *"
+            Antworten("OK")
+            Maus(f.Rez_Save, "OnClick")
+            Assert.Equal("Rezept erfolgreich gespeichert.", f.RezStatus.Text)
+            Assert.Equal(3, Satz(File.ReadAllBytes(Index), 8)(0))
         Finally
             Schliessen(f)
         End Try
