@@ -143,11 +143,12 @@ Public Class Form_Variablen
             End If
             TreeView_PLCs.Focus()
             TreeView_PLCs.Select()
-            TreeView_PLCs.EndUpdate()
         Catch
+        Finally
+            TreeView_PLCs.EndUpdate()
         End Try
         ' This restores the remembered selection once, 500 ms after showing. If the stored indices
-        ' no longer exist, the error is swallowed.
+        ' no longer exist, the error is swallowed and the tree is drawn again all the same.
         Timer1.Enabled = False
     End Sub
 

@@ -78,6 +78,15 @@ Public Class DialogeTests
         V.Button_Cancel.PerformClick()
         Assert.False(V.Visible)
         Assert.Equal("", F.TextBox_Steuern_Visible_Var.Text)
+
+        'die gemerkte Datei gibt es nicht mehr: der Baum zeichnet beim nächsten Mal trotzdem
+        File.Delete(P & "Tags/PLC1/Tags.txt")
+        F.Button_Call_Variablen_09.PerformClick()
+        Pumpen(700)
+        V.Button_Cancel.PerformClick()
+        F.Button_Call_Variablen_09.PerformClick()
+        Assert.True(V.TreeView_PLCs.Nodes(0).IsVisible)
+        V.Button_Cancel.PerformClick()
     End Sub
 
     <Fact>
