@@ -751,8 +751,7 @@ Partial Public Class Form1
 
             Cursor.Current = Cursors.Default
         Catch ex As Exception
-            ' Without a backup, the catch does nothing else: no message is shown, the cursor is
-            ' not reset and the exception is dropped.
+            ' Without a backup there is nothing to restore, and only the problem is reported.
             If SaveOverWrite = True Then
                 SaveOverWrite = False
                 Cursor.Current = Cursors.Default
@@ -770,7 +769,9 @@ Partial Public Class Form1
                 Else
                     MsgBox("Es ist ein Problem beim Speichern aufgetreten." & vbCr & "Sicherheitskopie konnte nicht wiederhergestellt werden.", MsgBoxStyle.Information)
                 End If
-
+            Else
+                Cursor.Current = Cursors.Default
+                MsgBox("Es ist ein Problem beim Speichern aufgetreten.", MsgBoxStyle.Information)
             End If
         End Try
 

@@ -127,6 +127,12 @@ Public Class SeitenTests
             Assert.Contains("Sicherheitskopie wurde wiederhergestellt", D.Texte.Single())
         End Using
         Assert.Equal(Seite, File.ReadAllText(P & "Pages/Start.tvp", Text.Encoding.GetEncoding("ISO-8859-1")))
+
+        'unter einem neuen Namen gibt es keine Sicherung, die Meldung kommt trotzdem
+        Using D As New Dialoge(Dialoge.Datei(P & "Pages/Neu.tvp"), Dialoge.Knopf(DialogResult.OK))
+            F.MenuItem_SaveAs.PerformClick()
+            Assert.Equal("Es ist ein Problem beim Speichern aufgetreten.", D.Texte.Single())
+        End Using
     End Sub
 
 End Class
