@@ -33,7 +33,7 @@ Partial Public Class Form1
     ''' line without "=" or without a comma throws.
     ''' </summary>
     Private Sub OpenVarTable(ByVal VarFile As String)
-        Dim fs As New FileStream(VarFile, FileMode.Open)
+        Dim fs As New FileStream(VarFile, FileMode.Open, FileAccess.Read)
         ' Closing the reader also closes the FileStream. FileMode.Open throws if the file does not
         ' exist.
         Dim sr As New StreamReader(fs)

@@ -138,7 +138,7 @@ Module GroundModul
 
         'Bildeinlesen und ausgabe
         Try
-            filein = New System.IO.FileStream(strfile, System.IO.FileMode.Open)
+            filein = New System.IO.FileStream(strfile, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             ' bis = 0 stands for the end of the file. For example, a 1000-byte file with von = 0
             ' gives a 1000-byte buffer and a read count of 1000.
             If bis = 0 Then bis = filein.Length

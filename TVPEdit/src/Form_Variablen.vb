@@ -154,7 +154,7 @@ Public Class Form_Variablen
 
     Private Sub OpenVarTable(ByVal VarFile As String)
 
-        Dim rFS As New FileStream(ProjectDirectory & SubDirectory.Tags & VarFile, FileMode.Open)
+        Dim rFS As New FileStream(ProjectDirectory & SubDirectory.Tags & VarFile, FileMode.Open, FileAccess.Read)
         Dim SR As New StreamReader(rFS)
         Dim strArr(0) As String
         Dim tmpLines() As String

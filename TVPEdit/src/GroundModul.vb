@@ -1194,7 +1194,7 @@ Module GroundModul
         If strfile = "" Then Return Nothing
         ' The file is opened before the Try, so a missing or locked file throws to the caller
         ' instead of returning Nothing.
-        Dim fre As New System.IO.FileStream(strfile, IO.FileMode.Open)
+        Dim fre As New System.IO.FileStream(strfile, IO.FileMode.Open, IO.FileAccess.Read)
         Try
             If bis = 0 Then bis = fre.Length
             ' Puffer is module-wide and is replaced on every call.
@@ -1306,7 +1306,7 @@ Module GroundModul
 
         SndTag.Name = IDFilename(IDFilename.Length - 1)
 
-        idv1 = New IO.FileStream(filename, IO.FileMode.Open)
+        idv1 = New IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read)
         ' A file shorter than 128 bytes is read from its start and has no tag.
         idv1.Seek(-Math.Min(128, idv1.Length), IO.SeekOrigin.End) 'Begin Tag
         idv1.Read(buffer, 0, 3)

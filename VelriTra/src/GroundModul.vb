@@ -1244,7 +1244,7 @@ Module GroundModul
         Dim VarFile_Line As String
         Dim SplitterStart() As String
 
-        Dim stream As New FileStream(VarFile, FileMode.Open)
+        Dim stream As New FileStream(VarFile, FileMode.Open, FileAccess.Read)
 
         Dim reader As New StreamReader(stream)
 
@@ -1531,7 +1531,7 @@ Module GroundModul
         'Prüfen auf Existenz, notwendig
         If strfile = "" Then Return Nothing
 
-        IFileStream = New FileStream(strfile, FileMode.Open)
+        IFileStream = New FileStream(strfile, FileMode.Open, FileAccess.Read)
 
         Try
             'damit die Funktion auch als Anzeige verwendet werden kann.
