@@ -327,9 +327,8 @@ Module GroundModul
     'Sub TextBoxConverter für D
     Public Sub TB_Block_D(ByVal Eingang As String)
 
-        ' Same rules as TB_Block_B with bounds 100 and -100 on the tenfold value. The upper clamp
-        ' returns 10.0. The lower clamp exits before the division and returns -100. Errors give
-        ' -99, because -1 lies inside this block's range.
+        ' Same rules as TB_Block_B with bounds 100 and -100 on the tenfold value. The clamps
+        ' return 10.0 and -10.0. Errors give -99, because -1 lies inside this block's range.
         Dim ConstFlag As Integer
 
         Try
@@ -352,7 +351,7 @@ Module GroundModul
             If TBBD_Ausgang > 100 Then TBBD_Ausgang = 100 : TBBD_Ausgang /= 10 : Exit Sub
 
             'untere Schranken check
-            If TBBD_Ausgang < -100 Then TBBD_Ausgang = -100 : Exit Sub
+            If TBBD_Ausgang < -100 Then TBBD_Ausgang = -100 : TBBD_Ausgang /= 10 : Exit Sub
 
             'ConstFlag Auswertung
             If ConstFlag = 1 Then TBBD_Ausgang = CSng(Eingang) : Exit Sub 'auf Grundform und weiter

@@ -1463,7 +1463,8 @@ Module GroundModul
     Public TBBD_Ausgang As Single
 
     ''' <summary>
-    ''' Same scheme, where values above 100 tenths return 10. The error value is -99.
+    ''' Same scheme, where values above 100 tenths return 10 and below -100 tenths -10. The error
+    ''' value is -99.
     ''' </summary>
     Public Sub TB_Block_D(ByVal Eingang As String)
         Dim CommaFlag As Integer = 0
@@ -1482,6 +1483,7 @@ Module GroundModul
                 TBBD_Ausgang = TBBD_Ausgang / 10
             ElseIf TBBD_Ausgang < -100 Then
                 TBBD_Ausgang = -100
+                TBBD_Ausgang = TBBD_Ausgang / 10
             Else
                 If CommaFlag = 1 Then
                     TBBD_Ausgang = CSng(Eingang)
