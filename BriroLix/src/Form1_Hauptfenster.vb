@@ -282,10 +282,10 @@ Partial Public Class Form1
         If System.IO.File.Exists(SaveFileDialog1.FileName) Then
             ' File.Move throws if the destination exists, so any earlier temp file is removed
             ' first.
-            If System.IO.File.Exists("C:\$$tvl$$.tmp") Then
-                System.IO.File.Delete("C:\$$tvl$$.tmp")
+            If System.IO.File.Exists(System.IO.Path.GetTempPath() & "$$tvl$$.tmp") Then
+                System.IO.File.Delete(System.IO.Path.GetTempPath() & "$$tvl$$.tmp")
             End If
-            System.IO.File.Move(SaveFileDialog1.FileName, "C:\$$tvl$$.tmp")
+            System.IO.File.Move(SaveFileDialog1.FileName, System.IO.Path.GetTempPath() & "$$tvl$$.tmp")
             SaveOverWrite = True
         End If
         ProjectFile = SaveFileDialog1.FileName

@@ -13,20 +13,20 @@ Partial Public Class Form1
         ' catch.
         Cursor.Current = Cursors.WaitCursor
 
-        ' Before anything is built, an existing page file is moved to one fixed backup at
-        ' C:\$$tvp$$.tmp. From then until the save succeeds, the page file does not exist on disk,
-        ' and the catch block moves the backup back. These steps sit outside the Try, so an
-        ' exception while deleting or moving goes to the caller and nothing is restored.
+        ' Before anything is built, an existing page file is moved to one fixed backup,
+        ' $$tvp$$.tmp in the temp folder. From then until the save succeeds, the page file does not
+        ' exist on disk, and the catch block moves the backup back. These steps sit outside the
+        ' Try, so an exception while deleting or moving goes to the caller and nothing is restored.
         If System.IO.File.Exists(ProjectSaveFile) = True Then
-            If System.IO.File.Exists("C:\$$tvp$$.tmp") = True Then
+            If System.IO.File.Exists(System.IO.Path.GetTempPath() & "$$tvp$$.tmp") = True Then
                 ' File.Move throws when its target exists, so an old backup is deleted first. Only
                 ' one backup is ever kept. After a successful save it stays on disk until the next
                 ' save removes it here.
-                System.IO.File.Delete("C:\$$tvp$$.tmp")
+                System.IO.File.Delete(System.IO.Path.GetTempPath() & "$$tvp$$.tmp")
             End If
 
             If System.IO.File.Exists(ProjectSaveFile) Then
-                System.IO.File.Move(ProjectSaveFile, "C:\$$tvp$$.tmp")
+                System.IO.File.Move(ProjectSaveFile, System.IO.Path.GetTempPath() & "$$tvp$$.tmp")
             End If
 
             ' Tells the catch block that a backup was made and may be restored. It is cleared
@@ -743,10 +743,10 @@ Partial Public Class Form1
             ' written then does not replace the new file with the backup.
             SaveOverWrite = False
 
-            ' This method never creates C:\$$csf$$.tmp. It is removed only after the page file has
+            ' This method never creates $$csf$$.tmp. It is removed only after the page file has
             ' been written.
-            If System.IO.File.Exists("C:\$$csf$$.tmp") = True Then
-                System.IO.File.Delete("C:\$$csf$$.tmp")
+            If System.IO.File.Exists(System.IO.Path.GetTempPath() & "$$csf$$.tmp") = True Then
+                System.IO.File.Delete(System.IO.Path.GetTempPath() & "$$csf$$.tmp")
             End If
 
             Cursor.Current = Cursors.Default
@@ -758,12 +758,12 @@ Partial Public Class Form1
                 ' Removes whatever file Save may have left, because File.Move fails when its
                 ' target exists. The backup is then put back under the original name. An exception
                 ' here leaves the catch and reaches the caller.
-                If System.IO.File.Exists("C:\$$tvp$$.tmp") = True Then
+                If System.IO.File.Exists(System.IO.Path.GetTempPath() & "$$tvp$$.tmp") = True Then
                     If System.IO.File.Exists(ProjectSaveFile) = True Then
                         System.IO.File.Delete(ProjectSaveFile)
                     End If
-                    System.IO.File.Move("C:\$$tvp$$.tmp", ProjectSaveFile)
-                    System.IO.File.Delete("C:\$$tvp$$.tmp")
+                    System.IO.File.Move(System.IO.Path.GetTempPath() & "$$tvp$$.tmp", ProjectSaveFile)
+                    System.IO.File.Delete(System.IO.Path.GetTempPath() & "$$tvp$$.tmp")
                     ' vbCr splits the message box text into two lines.
                     MsgBox("Es ist ein Problem beim Speichern aufgetreten." & vbCr & "Sicherheitskopie wurde wiederhergestellt.", MsgBoxStyle.Information)
                 Else

@@ -371,14 +371,14 @@ Module GroundModul
 
         ' The previous ColorSets.csf is moved to this fixed path as the backup. A leftover from an
         ' earlier run is removed first, since File.Move does not overwrite an existing target.
-        If IO.File.Exists("C:\$$csf$$.tmp") Then
-            IO.File.Delete("C:\$$csf$$.tmp")
+        If IO.File.Exists(IO.Path.GetTempPath() & "$$csf$$.tmp") Then
+            IO.File.Delete(IO.Path.GetTempPath() & "$$csf$$.tmp")
         End If
 
         If IO.File.Exists(MyProjectDirectory & SubDirectory.Pages & "ColorSets.csf") Then
             ' From here until the save succeeds, the project holds no ColorSets.csf, and the
             ' backup is the only copy.
-            IO.File.Move(MyProjectDirectory & SubDirectory.Pages & "ColorSets.csf", "C:\$$csf$$.tmp")
+            IO.File.Move(MyProjectDirectory & SubDirectory.Pages & "ColorSets.csf", IO.Path.GetTempPath() & "$$csf$$.tmp")
         End If
 
         ' The restore below covers only steps inside the Try. A failure in the delete or move
@@ -537,8 +537,8 @@ Module GroundModul
             XML_Document.Save(MyProjectDirectory & SubDirectory.Pages & "ColorSets.csf")
 
             ' The backup is kept only until the new file has been written.
-            If IO.File.Exists("C:\$$csf$$.tmp") Then
-                IO.File.Delete("C:\$$csf$$.tmp")
+            If IO.File.Exists(IO.Path.GetTempPath() & "$$csf$$.tmp") Then
+                IO.File.Delete(IO.Path.GetTempPath() & "$$csf$$.tmp")
             End If
 
             Cursor.Current = Cursors.Default
@@ -548,12 +548,12 @@ Module GroundModul
 
             ' Rollback: any partly written new file is removed, then the backup is moved back into
             ' place.
-            If IO.File.Exists("C:\$$csf$$.tmp") Then
+            If IO.File.Exists(IO.Path.GetTempPath() & "$$csf$$.tmp") Then
                 If IO.File.Exists(MyProjectDirectory & SubDirectory.Pages & "ColorSets.csf") Then
                     IO.File.Delete(MyProjectDirectory & SubDirectory.Pages & "ColorSets.csf")
                 End If
-                IO.File.Move("C:\$$csf$$.tmp", MyProjectDirectory & SubDirectory.Pages & "ColorSets.csf")
-                IO.File.Delete("C:\$$csf$$.tmp")
+                IO.File.Move(IO.Path.GetTempPath() & "$$csf$$.tmp", MyProjectDirectory & SubDirectory.Pages & "ColorSets.csf")
+                IO.File.Delete(IO.Path.GetTempPath() & "$$csf$$.tmp")
                 MsgBox("Es ist ein Problem beim Speichern aufgetreten." & vbCr & "Sicherheitskopie wurde wiederhergestellt.", MsgBoxStyle.Information)
                 Exit Sub
             End If
